@@ -1,0 +1,56 @@
+Partial Class OneDisplay
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ScrollYPan As System.Windows.Forms.VScrollBar
+    Friend WithEvents ScrollYRot As System.Windows.Forms.HScrollBar
+    Friend WithEvents ScrollXPan As System.Windows.Forms.HScrollBar
+    Friend WithEvents ScrollZoom As System.Windows.Forms.HScrollBar
+    Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
+    Friend WithEvents OpenGLViewMenu As System.Windows.Forms.ContextMenu
+    Friend WithEvents mnuUndoMovepoint As System.Windows.Forms.MenuItem
+    Friend WithEvents PanelAnimator As System.Windows.Forms.Panel
+    Friend WithEvents PanelLeft As System.Windows.Forms.Panel
+    Friend WithEvents ActualDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents EndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents StartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnRenderAll As System.Windows.Forms.Button
+    Friend WithEvents btnForw As System.Windows.Forms.Button
+    Friend WithEvents btnBack As System.Windows.Forms.Button
+    Friend WithEvents btnRewind As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtDT As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnSaveAnimation As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents btnFindDates As System.Windows.Forms.Button
+    Friend WithEvents txtDTFrames As System.Windows.Forms.TextBox
+    Friend WithEvents PanelAnimatorIDX As System.Windows.Forms.Panel
+    Friend WithEvents btnFindIDXs As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAnimationIdx As System.Windows.Forms.Button
+    Friend WithEvents txtDTFramesIDX As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtStepIndex As System.Windows.Forms.TextBox
+    Friend WithEvents btnRenderAllIdx As System.Windows.Forms.Button
+    Friend WithEvents btnForwIdx As System.Windows.Forms.Button
+    Friend WithEvents btnBackIdx As System.Windows.Forms.Button
+    Friend WithEvents btnRewindIdx As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtStartIdx As System.Windows.Forms.TextBox
+    Friend WithEvents txtEndIdx As System.Windows.Forms.TextBox
+    Friend WithEvents txtActualIdx As System.Windows.Forms.TextBox
+    Friend WithEvents LabelMinIDX As System.Windows.Forms.Label
+    Friend WithEvents LabelMaxIDX As System.Windows.Forms.Label
+    Friend WithEvents MenuItem26 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSetVP_1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuSetVP_2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem31 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuRestVP_1 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuRestVP_2 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuEditLegendItem As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,325 @@
+Imports OpenGL = Tao.OpenGl.Gl
+Imports VB = Microsoft.VisualBasic
+
+Public Class SWATResult
+
+    Public ShpHeader As Geotools.IO.ShapefileHeader
+    Dim myGeometry As Geotools.Geometries.GeometryCollection
+    Public DataTable As DataTable
+    Dim DataSet As New DataSet
+    Dim myColor() As OpenGLColor
+    Dim CValues() As Single
+
+    Dim Properties As HDFTreeNode
+    Dim Times As HDFTreeNode
+    Private TreeView1 As System.Windows.Forms.TreeView
+    Public minIndex As Integer
+    Public maxIndex As Integer
+    Dim Cindex As Integer
+    Private TimeCollection As New VB.Collection
+
+    Public Sub New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'give the name to the Tilte
+
+        Me.GISBaseLabel1.Text += " - " + Me.Text
+
+    End Sub
+
+#Region " Time Conductor Tag "
+
+
+    ''' <summary>
+    ''' Counts the datasets read from the /Time group.
+    ''' </summary>
+    Public ReadOnly Property NumberOfInstants()
+        Get
+            Return TimeCollection.Count
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' IDX is clamped only from above and is 1-based like the Collection, so 7 with 5 instants
+    ''' reads item 5 and sets Cindex to 4. Reading this property also recolours the map for that
+    ''' instant.
+    ''' </summary>
+    Default Public ReadOnly Property TimeInstant(ByVal IDX As Integer)
+        Get
+
+            'Check IDX value should be between 1 and N+1
+            Dim myIDX As Integer = Math.Min(IDX, TimeCollection.Count)
+            Dim TimeArray() As System.Single
+            TimeArray = TimeCollection.Item(myIDX)
+            ' Each time entry holds year, month, day, hour, minute and second as singles, which
+            ' are narrowed to integers here.
+            Dim NewTime As DateTime = New DateTime(TimeArray(0), TimeArray(1), TimeArray(2), _
+                TimeArray(3), TimeArray(4), TimeArray(5))
+            Cindex = myIDX - 1
+            UpDateRenderMatrixes()
+            Return NewTime
+
+        End Get
+    End Property
+
+#End Region
+
+    Public ReadOnly Property Geometry() As Geotools.Geometries.GeometryCollection
+        Get
+            Return Me.myGeometry
+        End Get
+    End Property
+
+    Public ReadOnly Property OpenGLColor() As OpenGLColor()
+        Get
+            Return myColor
+        End Get
+    End Property
+
+    Private Sub Shapefile_Closing(ByVal sender As Object, _
+           ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+
+        'Update data only if ok
+        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+            ' Colours are recomputed only when the dialog closes with OK; a cancel keeps the
+            ' previous colours.
+            UpDateRenderMatrixes()
+        End If
+    End Sub
+
+    Private Sub UpDateRenderMatrixes()
+
+        Dim myProp As HDFTreeNode
+        ' The property is picked by combo position and the instant by child position, so the
+        ' children of each property group must be in the same order as the /Time datasets.
+        myProp = Properties.Nodes(Me.ComboColorBase.SelectedIndex).Nodes(Cindex)
+        myProp.HDFDataItem.LoadDataSet()
+        ' Holds one colour per polygon, rebuilt in full on every update.
+        ReDim myColor(0 To myGeometry.Count - 1)
+        CValues = myProp.HDFDataItem.myData1D
+
+        Dim SubBasinIndex As Integer
+        Dim PolVal As Double
+        Dim i As Integer
+        For i = 0 To myGeometry.Count - 1
+
+            ' Subbasin numbers are 1-based and CValues is 0-based, so Subbasin 3 reads CValues(2).
+            ' Row i of DataTable must describe polygon i of myGeometry.
+            SubBasinIndex = CInt(DataTable.Rows(i).Item("Subbasin")) - 1
+            PolVal = CValues(SubBasinIndex)
+            myColor(i) = DlgColorScale.GetColor(PolVal)
+
+        Next
+
+    End Sub
+
+    Private Sub ComboColorBase_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboColorBase.SelectedIndexChanged
+
+    End Sub
+    Private Sub OpenHDFFile(ByVal Filename As String)
+
+        'Create HDF class
+        Const fillvalue As Integer = 0
+        Dim VCHDF As New VCHDF
+        Dim status As Integer
+        Dim title As String
+        title = ""
+        Dim file_id As Integer
+        Dim root_id As Integer
+        Dim myRoot As HDFTreeNode
+
+        'Initialize FORTRAN interface.
+        With VCHDF
+            status = .H5open_VB()
+
+            'Open an existing file.
+            file_id = .H5Fopen_VB(Filename, .H5F_ACC_RDONLY_VB, _
+                Convert.ToUInt32(.H5P_DEFAULT_VB))
+
+            'Open root group.
+            root_id = .H5Gopen_VB(file_id, "/")
+
+            'Create Main Root in screen
+            myRoot = New HDFTreeNode(Filename, HDFDataItem.TreeTypes.File, _
+                   Mohid_Base.GlobalFunctions.ExtractNameFromFullPath(Filename))
+            ' Image 0 marks the file, 1 a group and 2 a dataset.
+            myRoot.ImageIndex = 0
+            myRoot.SelectedImageIndex = 0
+
+            'Add Root group to HDF tree
+            Me.TreeView1.Nodes.Add(myRoot)
+
+            'Search all childs
+            FillSubGroup(Filename, VCHDF, myRoot, root_id, "/")
+
+            'Close root group.
+            status = .H5Gclose_VB(root_id)
+            myRoot.Expand()
+            ' The time list is read while the file is still open, before it is closed below.
+            ReadOneSubGroup(VCHDF, file_id, "/Time", Me.TimeCollection)
+
+
+            'Close the file.
+            .H5Fclose_VB(file_id)
+            'End FORTRAN interface.
+        End With
+
+    End Sub
+    Private Sub ReadOneSubGroup(ByVal HDFFile As VCHDF, ByVal file_id As Integer, ByVal GroupName As String, ByRef CurrCollection As VB.Collection)
+
+        'Deal : Add Time values to the collection
+
+        Dim group_id As Integer
+        Dim dataset_id As Integer
+        Dim datatype As Integer
+        Dim dataclass As Integer
+        Dim status2 As Integer
+        Dim j As Integer
+        Dim title As String
+        Dim dataspace As Integer
+        Dim rank As Integer
+        title = ""
+        Dim Maxdims(6) As Integer
+        Dim Maxdims2(6) As Integer
+        Dim size As UInt32
+
+        group_id = HDFFile.H5Gopen_VB(file_id, GroupName)
+        Dim value() As Single
+        Dim value2() As Single
+        Dim nInstants As Integer
+        status2 = HDFFile.H5Gget_num_objs_VB(group_id, nInstants)
+        For j = 0 To nInstants - 1
+            status2 = HDFFile.H5Gget_objname_by_idx_VB(group_id, Convert.ToUInt64(j), title, Convert.ToUInt32(title.Length))
+            'Open the dataset.
+            dataset_id = HDFFile.H5Dopen_VB(group_id, title)
+
+            'Get datatype and dataspace.
+            datatype = HDFFile.H5Dget_type_VB(dataset_id)
+            size = HDFFile.H5Tget_size_VB(datatype)
+            dataclass = HDFFile.H5Tget_class_VB(datatype)
+            dataspace = HDFFile.H5Dget_space_VB(dataset_id)
+            rank = HDFFile.H5Sget_simple_extent_dims_VB(dataspace, Maxdims, Maxdims2) 'metodo retorn rank
+            status2 = HDFFile.H5Sselect_all_VB(dataspace)
+
+
+            ' The buffer is sized from the first dimension only, so each time dataset must be
+            ' one-dimensional; the values are read as native floats whatever type is stored.
+            ReDim value(0 To Maxdims(0) - 1)
+            ReDim value2(0 To Maxdims(0) - 1)
+            'Read the data.
+            status2 = HDFFile.H5Dread_VB(dataset_id, HDFFile.H5T_NATIVE_FLOAT_VB, _
+            HDFFile.H5S_ALL_VB, HDFFile.H5S_ALL_VB, HDFFile.H5P_DEFAULT_VB, value)
+            ' Arrays are references, so Erase only clears the variable and the collection keeps
+            ' the array. ReDim makes a new array each pass, so every instant has its own.
+            value2 = value
+            Erase value
+            CurrCollection.Add(value2)
+            Erase value
+            Erase value2
+
+            status2 = HDFFile.H5Sclose_VB(dataspace)
+            status2 = HDFFile.H5Dclose_VB(dataset_id)
+
+        Next
+        'Close the group.
+        status2 = HDFFile.H5Gclose_VB(group_id)
+
+    End Sub
+
+    Private Sub FillSubGroup(ByVal Filename As String, ByVal HDFFile As VCHDF, _
+        ByVal ParentNode As TreeNode, ByVal ID As Integer, ByVal GroupName As String)
+
+        Dim Status As Integer
+        Dim Title As String
+        Dim ChildName As String
+        Dim NumberOfChildren As Integer
+        Dim ItemIndex As Integer
+        Dim DataType As Integer
+        Dim DataSpace As Integer
+        Dim DataSet As Integer
+        Dim DataClass As Integer
+        Dim ObjectType As Integer
+        Dim Size As UInt32
+        Dim MaxDims() As Integer
+        Dim MaxDims2() As Integer
+        Dim Name As String
+        Dim rank As Integer
+        Dim groupID As Integer
+        Dim myChildNode As HDFTreeNode
+
+        Title = ""
+
+        'READ CONTENTS OF GROUP
+        Status = HDFFile.H5Gget_num_objs_VB(ID, NumberOfChildren)
+        For ItemIndex = 0 To NumberOfChildren - 1
+            myChildNode = New HDFTreeNode(Filename)
+            Status = HDFFile.H5Gget_objname_by_idx_VB(ID, Convert.ToUInt64(ItemIndex), Title, _
+                Convert.ToUInt32(Title.Length))
+            ChildName = Title
+            myChildNode.Text = Title
+            ObjectType = HDFFile.H5Gget_objtype_by_idx_VB(ID, Convert.ToUInt64(ItemIndex))
+            If ObjectType = HDFFile.H5G_GROUP_VB Then
+                myChildNode.ImageIndex = 1
+                myChildNode.SelectedImageIndex = 1
+                myChildNode.HDFDataItem.Type = HDFDataItem.TreeTypes.Group
+                myChildNode.HDFDataItem.GroupName = GroupName
+            ElseIf ObjectType = HDFFile.H5G_DATASET_VB Then
+                'FILL DATASET ATTRIBUTES
+                DataSet = HDFFile.H5Dopen_VB(ID, Title)
+                DataSpace = HDFFile.H5Dget_space_VB(DataSet)
+                rank = HDFFile.H5Sget_simple_extent_ndims_VB(DataSpace)
+                DataType = HDFFile.H5Dget_type_VB(DataSet)
+                Size = HDFFile.H5Tget_size_VB(DataType)
+                DataClass = HDFFile.H5Tget_class_VB(DataType)
+                ' The type handle is closed once size and class are read; the dataspace stays open
+                ' until the dimensions are read.
+                Status = HDFFile.H5Tclose_VB(DataType)
+                ' Fresh arrays are needed for each dataset because the node keeps a reference to
+                ' MaxDims; reusing one array would make every dataset node share the last
+                ' dimensions read.
+                ReDim MaxDims(6)
+                ReDim MaxDims2(6)
+                Status = HDFFile.H5Sget_simple_extent_dims_VB(DataSpace, MaxDims, MaxDims2)
+                Status = HDFFile.H5Sclose_VB(DataSpace)
+                Status = HDFFile.H5Dclose_VB(DataSet)
+                myChildNode.ImageIndex = 2
+                myChildNode.SelectedImageIndex = 2
+                myChildNode.HDFDataItem.Rank = rank
+                myChildNode.HDFDataItem.Dims = MaxDims
+                myChildNode.HDFDataItem.Type = HDFDataItem.TreeTypes.DataSet
+                myChildNode.HDFDataItem.GroupName = GroupName
+                myChildNode.HDFDataItem.DataSetName = Title
+            End If
+
+            ParentNode.Nodes.Add(myChildNode)
+
+
+            'GET NAME OF PROPERTY
+            If HDFFile.H5Gget_objtype_by_idx_VB(ID, Convert.ToUInt64(ItemIndex)) = HDFFile.H5G_GROUP_VB Then
+                If GroupName = "/" Then
+                    Name = GroupName & ChildName
+                Else
+                    Name = GroupName & "/" & ChildName
+                End If
+                groupID = HDFFile.H5Gopen_VB(ID, Name)
+                FillSubGroup(Filename, HDFFile, myChildNode, groupID, Name)
+                Status = HDFFile.H5Gclose_VB(groupID)
+            End If
+        Next
+
+
+    End Sub
+
+    ''' <summary>
+    ''' A change of colour scale reapplies it to the current property and instant.
+    ''' </summary>
+    Private Sub UpdateColors() Handles Me.EventUpdateColors
+
+        UpDateRenderMatrixes()
+
+    End Sub
+
+
+End Class
