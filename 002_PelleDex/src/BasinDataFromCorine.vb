@@ -107,6 +107,78 @@ Partial Public Class BasinDataFromCorine
         End While
 
     End Sub
+    ''' <summary>
+    ''' The code column combo gets the columns of the selected shapefile.
+    ''' </summary>
+    Private Sub chkListShapes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If Me.chkListShapes.SelectedItems.Count = 0 Then Exit Sub
+
+        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
+        Dim Column As DataColumn
+
+        Me.ComboBoxShapeColumns.Items.Clear()
+        For Each Column In myShapes.DataTable.Columns
+            Me.ComboBoxShapeColumns.Items.Add(Column.ColumnName)
+        Next
+        Me.ComboBoxShapeColumns.SelectedIndex = 0
+
+    End Sub
+
+    ''' <summary>
+    ''' DataTable1 gets one row a distinct code of the chosen column.
+    ''' </summary>
+    Private Sub ComboBoxShapeColumns_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
+        Dim ShapeValue As DataRow
+        Dim NewRow As DataRow
+
+        Me.DataTable1.Clear()
+        For Each ShapeValue In myShapes.DataTable.DefaultView.ToTable(True, Me.ComboBoxShapeColumns.Text).Rows
+            NewRow = Me.DataTable1.NewRow()
+            NewRow(0) = ShapeValue(0).ToString
+            Me.DataTable1.Rows.Add(NewRow)
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes grid data over the selected grid: DefaultValue everywhere, then in each polygon the
+    ''' value of the CorinePair whose code is the polygon's code (codes not in Values keep the default).
+    ''' </summary>
+    Private Sub ProcessOneGridData_2(ByVal OutputFile As ReadFile, ByVal DefaultValue As Single, ByVal Values As ArrayList)
+
+        If Me.chkListShapes.SelectedItems.Count <> 1 Then
+            MsgBox("Please Select a Shapefile", 64, "Information")
+            Exit Sub
+        End If
+
+        Dim myDisplay As OneDisplay = Me.Owner
+        Dim myShapes As Shapefile = myDisplay(Me.chkListShapes.SelectedItems(0))
+        Dim NewGridData As New Bathymetry(CType(myDisplay(Me.chkListGrids.SelectedItems(0)), Grid), DefaultValue)
+        Dim CenterX(,), CenterY(,) As Single
+        Dim Pair As CorinePair
+        Dim i, k As Integer
+
+        ShapeToGridData.CellCenters(NewGridData, CenterX, CenterY)
+
+        Me.ProgressBar1.Maximum = myShapes.Geometry.Count
+        For i = 0 To myShapes.Geometry.Count - 1
+            For Each Pair In Values
+                If Pair.Code = CInt(myShapes.DataTable.Rows(i).Item(Me.ComboBoxShapeColumns.Text)) Then
+                    For k = 0 To myShapes.Geometry(i).NumGeometries - 1
+                        ShapeToGridData.FindGridPointsInPolygon(myShapes.Geometry(i).GetGeometryN(k), CenterX, CenterY, NewGridData, Pair.Value)
+                    Next
+                End If
+            Next
+            Me.ProgressBar1.Value = i + 1
+        Next
+
+        NewGridData.SaveData(False, New OutData(OutputFile.File))
+
+    End Sub
+
     Private Sub chkOverLand_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkOverLand.CheckedChanged
         OutputFileManning.Enabled = chkOverLand.Checked
 

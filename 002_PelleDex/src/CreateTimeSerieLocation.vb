@@ -22,6 +22,47 @@ Public Class CreateTimeSerieLocation
         ConvertToTimeSeriesLocation()
     End Sub
 
+    ''' <summary>
+    ''' Writes the time serie location file: the output keys, then the blocks of every checked XYZ
+    ''' file over the checked grid data.
+    ''' </summary>
+    Private Sub ConvertToTimeSeriesLocation()
+        Dim MyDisplay As OneDisplay
+        Dim TimeSerieLocationFile As Mohid_Base.OutData
+        Dim XYZItem As ListViewItem
+
+        If chkGridDataFiles.CheckedItems.Count <> 1 Then
+            MsgBox("One Grid Data file must be selected.", MsgBoxStyle.Exclamation, "Invalid option")
+            Exit Sub
+        End If
+
+        If chkXYZFiles.CheckedItems.Count = 0 Then
+            MsgBox("At least one XYZ file must be selected.", MsgBoxStyle.Exclamation, "Invalid option")
+            Exit Sub
+        End If
+
+        If Locations.File = Nothing Then
+            MsgBox("Please select the new file path.", MsgBoxStyle.Exclamation, "Invalid option")
+            Exit Sub
+        End If
+
+        MyDisplay = Me.Owner
+
+        TimeSerieLocationFile = New Mohid_Base.OutData(Locations.File)
+        TimeSerieLocationFile.WriteDataLine("DT_OUTPUT_TIME", DTOutputTime.Value)
+        TimeSerieLocationFile.WriteDataLine("MAX_BUFFER_SIZE", MaxBufferSize.Value)
+        TimeSerieLocationFile.WriteBlankLine()
+
+        For Each XYZItem In chkXYZFiles.CheckedItems
+            OneTimeSerieLocation(MyDisplay(XYZItem), TimeSerieLocationFile, MyDisplay(chkGridDataFiles.CheckedItems(0)))
+        Next
+
+        TimeSerieLocationFile.Finish()
+
+        If chkOpenFile.Checked Then Process.Start(Locations.File)
+
+    End Sub
+
     Private Sub chkFindAlternativeLocations_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFindAlternativeLocations.CheckedChanged
         ' Minimum Depth only matters for the alternative-location search, so it is editable only
         ' while that option is checked; it starts disabled.

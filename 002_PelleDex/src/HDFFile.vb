@@ -348,6 +348,248 @@ Public Class HDFFile
 
     End Sub
 
+    ''' <summary>
+    ''' The 2D field of one dataset: 3D data gives the layer GetSlice picks.
+    ''' </summary>
+    Private Function Field2D(ByVal Item As HDFListViewItem) As Single(,)
+        If Item.HDFDataItem.Rank = 3 Then
+            Return Me.HDFData.GetSlice(Item.HDFDataItem.myData3D)
+        End If
+        Return Item.HDFDataItem.myData2D
+    End Function
+
+    ''' <summary>
+    ''' One matrix per mapping dataset (WaterPoints2D, or OpenPoints per instant); a cell is mapped
+    ''' when its value is 1. Without mapping data one matrix, all True, over the first grid.
+    ''' </summary>
+    Private Sub CalculateMappingMatrixes()
+        While Me.MappingMatrixes2D.Count > 0
+            Me.MappingMatrixes2D.Remove(1)
+        End While
+        Dim Data(,) As Single
+        Dim Map(,) As Boolean
+        Dim I, J As Integer
+        For Each Item As HDFListViewItem In Me.HDFData.ListMapping.Items
+            Me.ProgressLabel.Text = "Calculating Mapping " & Item.HDFDataItem.GroupName & Item.HDFDataItem.DataSetName
+            ProgressLabel.Refresh()
+            Data = Field2D(Item)
+            ReDim Map(Data.GetUpperBound(0), Data.GetUpperBound(1))
+            For I = 0 To Data.GetUpperBound(0)
+                For J = 0 To Data.GetUpperBound(1)
+                    Map(I, J) = (Data(I, J) = 1)
+                Next
+            Next
+            Me.MappingMatrixes2D.Add(Map)
+        Next
+        If Me.MappingMatrixes2D.Count = 0 Then
+            Data = Me.ConnectionX(False, Nothing, 1)
+            ReDim Map(Data.GetUpperBound(0) - 1, Data.GetUpperBound(1) - 1)
+            For I = 0 To Data.GetUpperBound(0) - 1
+                For J = 0 To Data.GetUpperBound(1) - 1
+                    Map(I, J) = True
+                Next
+            Next
+            Me.MappingMatrixes2D.Add(Map)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' One colour matrix per colour dataset. myZmin and myZmax span the mapped cells of all steps.
+    ''' </summary>
+    Private Sub CalculateColorMatrixes()
+        While Me.ColorMatrixes2D.Count > 0
+            Me.ColorMatrixes2D.Remove(1)
+        End While
+        Dim Count As Integer = 1
+        Dim First As Boolean = True
+        Dim Data(,) As Single
+        Dim Map(,) As Boolean
+        Dim Colors(,) As OpenGLColor
+        Dim I, J As Integer
+        For Each Item As HDFListViewItem In Me.HDFData.ListColor.Items
+            Me.ProgressLabel.Text = "Calculating Colors " & Item.HDFDataItem.GroupName & Item.HDFDataItem.DataSetName
+            ProgressLabel.Refresh()
+            Data = Field2D(Item)
+            Map = Me.Mapping(False, Nothing, Count)
+            ReDim Colors(Data.GetUpperBound(0), Data.GetUpperBound(1))
+            For I = 0 To Data.GetUpperBound(0)
+                For J = 0 To Data.GetUpperBound(1)
+                    Colors(I, J) = Me.DlgColorScale.GetColor(Data(I, J))
+                    If Map(I, J) Then
+                        If First Or Data(I, J) < myZmin Then myZmin = Data(I, J)
+                        If First Or Data(I, J) > myZmax Then myZmax = Data(I, J)
+                        First = False
+                    End If
+                Next
+            Next
+            Me.ColorMatrixes2D.Add(Colors)
+            Count = Count + 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' One date per time dataset: year, month, day, hour, minute and second.
+    ''' </summary>
+    Private Sub CalculateTimeStrings()
+        While Me.Dates.Count > 0
+            Me.Dates.Remove(1)
+        End While
+        Dim T() As Single
+        For Each Item As HDFListViewItem In Me.HDFData.ListTime.Items
+            T = Item.HDFDataItem.myData1D
+            Me.Dates.Add(New Date(CInt(T(0)), CInt(T(1)), CInt(T(2)), CInt(T(3)), CInt(T(4)), 0).AddSeconds(T(5)))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Contour lines per contour dataset, by marching squares over the cell centres, from
+    ''' ValMinimum to ValMaximum by ValStep. A square is used only when its four cells are mapped.
+    ''' </summary>
+    Private Sub CalculateContourLines()
+        While Me.ContourLines2D.Count > 0
+            Me.ContourLines2D.Remove(1)
+        End While
+        Dim Count As Integer = 1
+        Dim Data(,) As Single
+        Dim Map(,) As Boolean
+        Dim CX(,) As Single, CY(,) As Single
+        Dim Centre(,) As PointF
+        Dim Segments As ArrayList
+        Dim Line As OneLine
+        Dim Level As Single
+        Dim Factor As Single
+        Dim I, J, K, N, L As Integer
+        Dim V(3) As Single
+        Dim P(3) As PointF
+        Dim Cut(3) As PointF
+        Dim Ends(3) As Integer
+        For Each Item As HDFListViewItem In Me.HDFData.ListContour.Items
+            Me.ProgressLabel.Text = "Calculating Contour Lines " & Item.HDFDataItem.GroupName & Item.HDFDataItem.DataSetName
+            ProgressLabel.Refresh()
+            Data = Field2D(Item)
+            Map = Me.Mapping(False, Nothing, Count)
+            CX = Me.ConnectionX(False, Nothing, Count)
+            CY = Me.ConnectionY(False, Nothing, Count)
+            ReDim Centre(Data.GetUpperBound(0), Data.GetUpperBound(1))
+            For I = 0 To Data.GetUpperBound(0)
+                For J = 0 To Data.GetUpperBound(1)
+                    Centre(I, J).X = CSng((CX(I, J) + CX(I + 1, J) + CX(I, J + 1) + CX(I + 1, J + 1)) / 4)
+                    Centre(I, J).Y = CSng((CY(I, J) + CY(I + 1, J) + CY(I, J + 1) + CY(I + 1, J + 1)) / 4)
+                Next
+            Next
+            Segments = New ArrayList
+            L = 0
+            Level = Me.ValMinimum.Value
+            While Level <= Me.ValMaximum.Value
+                Line.ID = L
+                Line.Color = Me.IsolineColorSettings.GetColor(Level)
+                Line.LineWidth = Me.ValLineWidth.Value
+                Line.StartZ = Level
+                Line.EndZ = Level
+                For I = 0 To Data.GetUpperBound(0) - 1
+                    For J = 0 To Data.GetUpperBound(1) - 1
+                        If Map(I, J) And Map(I + 1, J) And Map(I + 1, J + 1) And Map(I, J + 1) Then
+                            ' The square's corners in turn; edge K runs from corner K to corner K + 1.
+                            V(0) = Data(I, J) : P(0) = Centre(I, J)
+                            V(1) = Data(I + 1, J) : P(1) = Centre(I + 1, J)
+                            V(2) = Data(I + 1, J + 1) : P(2) = Centre(I + 1, J + 1)
+                            V(3) = Data(I, J + 1) : P(3) = Centre(I, J + 1)
+                            N = 0
+                            For K = 0 To 3
+                                If (V(K) >= Level) <> (V((K + 1) Mod 4) >= Level) Then
+                                    Factor = (Level - V(K)) / (V((K + 1) Mod 4) - V(K))
+                                    Cut(K).X = P(K).X + Factor * (P((K + 1) Mod 4).X - P(K).X)
+                                    Cut(K).Y = P(K).Y + Factor * (P((K + 1) Mod 4).Y - P(K).Y)
+                                    Ends(N) = K
+                                    N = N + 1
+                                End If
+                            Next
+                            If N = 2 Then
+                                Line.StartPoint = Cut(Ends(0))
+                                Line.EndPoint = Cut(Ends(1))
+                                Segments.Add(Line)
+                            ElseIf N = 4 Then
+                                ' Saddle: the mean of the corners decides which corners are cut off.
+                                If ((V(0) + V(1) + V(2) + V(3)) / 4 >= Level) = (V(0) >= Level) Then
+                                    Line.StartPoint = Cut(0) : Line.EndPoint = Cut(1) : Segments.Add(Line)
+                                    Line.StartPoint = Cut(2) : Line.EndPoint = Cut(3) : Segments.Add(Line)
+                                Else
+                                    Line.StartPoint = Cut(3) : Line.EndPoint = Cut(0) : Segments.Add(Line)
+                                    Line.StartPoint = Cut(1) : Line.EndPoint = Cut(2) : Segments.Add(Line)
+                                End If
+                            End If
+                        End If
+                    Next
+                Next
+                L = L + 1
+                Level = Me.ValMinimum.Value + L * Me.ValStep.Value
+            End While
+            Me.ContourLines2D.Add(CType(Segments.ToArray(GetType(OneLine)), OneLine()))
+            Count = Count + 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Bottom Z per bottom dataset.
+    ''' </summary>
+    Private Sub CalculateBottomMatrixes()
+        While Me.BottomMatrixes2D.Count > 0
+            Me.BottomMatrixes2D.Remove(1)
+        End While
+        For Each Item As HDFListViewItem In Me.HDFData.ListBottom.Items
+            Me.ProgressLabel.Text = "Calculating Bottom " & Item.HDFDataItem.GroupName & Item.HDFDataItem.DataSetName
+            ProgressLabel.Refresh()
+            Me.BottomMatrixes2D.Add(Field2D(Item))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' One colour matrix per bottom matrix, from the bottom colour settings.
+    ''' </summary>
+    Private Sub CalculateBottomColor()
+        While Me.BottomColorMatrixes.Count > 0
+            Me.BottomColorMatrixes.Remove(1)
+        End While
+        Dim Colors(,) As OpenGLColor
+        Dim I, J As Integer
+        For Each Bottom As Single(,) In Me.BottomMatrixes2D
+            ReDim Colors(Bottom.GetUpperBound(0), Bottom.GetUpperBound(1))
+            For I = 0 To Bottom.GetUpperBound(0)
+                For J = 0 To Bottom.GetUpperBound(1)
+                    Colors(I, J) = Me.BottomColorSettings.GetColor(Bottom(I, J))
+                Next
+            Next
+            Me.BottomColorMatrixes.Add(Colors)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The vertical coordinate of the chosen layer (GetSlice), one per vertical dataset.
+    ''' </summary>
+    Private Sub CalculateConnectionZMatrixes()
+        While Me.ConnectionZ2D.Count > 0
+            Me.ConnectionZ2D.Remove(1)
+        End While
+        For Each Item As HDFListViewItem In Me.HDFData.ListVerticalZ.Items
+            Me.ProgressLabel.Text = "Calculating Vertical Connections " & Item.HDFDataItem.GroupName & Item.HDFDataItem.DataSetName
+            ProgressLabel.Refresh()
+            Me.ConnectionZ2D.Add(Field2D(Item))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The 1-based step to show. By index it is Index itself; by date the last step whose date is
+    ''' not after ActualTime, or 0 before the first date.
+    ''' </summary>
+    Private Function CurrentIndex(ByVal IndexByDate As Boolean, ByVal ActualTime As Date, ByVal Index As Integer) As Integer
+        If Not IndexByDate Then Return Index
+        Dim i As Integer
+        CurrentIndex = 0
+        For i = 1 To Me.Dates.Count
+            If CDate(Me.Dates.Item(i)) <= ActualTime Then CurrentIndex = i
+        Next
+    End Function
+
     Default Public Overloads ReadOnly Property Mapping(ByVal IndexByDate As Boolean, ByVal ActualTime As Date, ByVal index As Integer) As Boolean(,)
         Get
             Dim i As Integer
@@ -417,8 +659,8 @@ Public Class HDFFile
     Public ReadOnly Property ConnectionZ(ByVal idx As Integer) As Single(,)
         Get
             Dim i As Integer
-            ' Clamped to the vertical list count minus one. There is no lower bound.
-            i = System.Math.Min(idx, Me.HDFData.ListVerticalZ.Items.Count - 1)
+            ' Clamped to the vertical list count. There is no lower bound.
+            i = System.Math.Min(idx, Me.HDFData.ListVerticalZ.Items.Count)
             Return Me.ConnectionZ2D.Item(i)
         End Get
     End Property

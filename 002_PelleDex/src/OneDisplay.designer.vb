@@ -1,6 +1,33 @@
 Partial Class OneDisplay
     Inherits System.Windows.Forms.Form
 
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ListDisplay As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageListDisplay As System.Windows.Forms.ImageList
+    Friend WithEvents DisplayListMenuProperties As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuSep1 As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuZoomToSelected As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuZoomToChecked As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuSep2 As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuMergeColorScales As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuSep3 As System.Windows.Forms.MenuItem
+    Friend WithEvents DisplayListMenuRemove As System.Windows.Forms.MenuItem
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents StatusBar1 As System.Windows.Forms.StatusBar
+    Friend WithEvents StatusBarCoordinates As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarCurrentAction As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarTime As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents StatusBarMemUsage As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents OpenFileGeneral As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OpenGLView As Tao.Platform.Windows.SimpleOpenGlControl
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents FontDialog2 As System.Windows.Forms.FontDialog
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents SaveFileAsDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents ScrollXRot As System.Windows.Forms.VScrollBar
     Friend WithEvents ScrollYPan As System.Windows.Forms.VScrollBar
     Friend WithEvents ScrollYRot As System.Windows.Forms.HScrollBar
     Friend WithEvents ScrollXPan As System.Windows.Forms.HScrollBar

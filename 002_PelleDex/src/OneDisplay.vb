@@ -760,4 +760,544 @@ Partial Public Class OneDisplay
 
 #End Region
 
+    ''' <summary>
+    ''' The one legend item of the display; its settings go into the project file.
+    ''' </summary>
+    Friend Legend As New LegendItems
+
+    ''' <summary>
+    ''' Viewports 1 and 2: ScrollXPan, ScrollYPan, ScrollZoom, ScrollXRot and ScrollYRot as they were
+    ''' kept. Nothing until kept.
+    ''' </summary>
+    Private Viewports(2)() As Integer
+
+    ''' <summary>
+    ''' The point last moved and where it stood before. Nothing in this version moves points, so it
+    ''' stays Nothing and Undo Move Point does nothing.
+    ''' </summary>
+    Private MovedPoint As DataRow
+    Private MovedPointOrigin As PointF
+
+    ''' <summary>
+    ''' Render All plays the index animator when True, else the date animator.
+    ''' </summary>
+    Private AnimateByIndex As Boolean
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        Me.ListDisplay.ContextMenu = New ContextMenu(New MenuItem() {Me.DisplayListMenuProperties, Me.DisplayListMenuSep1, _
+            Me.DisplayListMenuZoomToSelected, Me.DisplayListMenuZoomToChecked, Me.DisplayListMenuSep2, _
+            Me.DisplayListMenuMergeColorScales, Me.DisplayListMenuSep3, Me.DisplayListMenuRemove})
+        ' The scroll bars of Panel2 move the view (pan, zoom, rotation).
+        Me.Panel2.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' The layer a list item (a myDataItem) holds.
+    ''' </summary>
+    Default Public ReadOnly Property Item(ByVal ListItem As ListViewItem) As Object
+        Get
+            Return CType(ListItem, myDataItem).ItemData
+        End Get
+    End Property
+
+#Region " Layers "
+
+    ''' <summary>
+    ''' Opens each file as a checked layer. FilterIndex is the 1-based index of OpenFileGeneral's
+    ''' filter; with All Files the kind comes from the extension. A file that fails adds nothing.
+    ''' </summary>
+    Public Sub OpenFiles(ByVal FileNames() As String, ByVal FilterIndex As Integer)
+        ' In the order of OpenFileGeneral's filter
+        Dim Kinds() As myDataItem.ObjectTypes = {myDataItem.ObjectTypes.XYZPoints, myDataItem.ObjectTypes.Polygons, _
+            myDataItem.ObjectTypes.Lines, myDataItem.ObjectTypes.Grid, myDataItem.ObjectTypes.DataGrid, _
+            myDataItem.ObjectTypes.BackGroundImage, myDataItem.ObjectTypes.DrainageNetwork, _
+            myDataItem.ObjectTypes.Animation, myDataItem.ObjectTypes.ShapeFile}
+        Dim Extensions() As String = {".xyz", ".xy", ".lin", ".grd", ".dat", ".img", ".dnt", ".hdf5", ".shp"}
+        Dim FileName As String
+        Dim FileKind As Integer
+        Dim Success As Boolean
+        Dim NewItem As myDataItem
+        Dim Result As SWATResult
+
+        For Each FileName In FileNames
+            Success = False
+            FileKind = FilterIndex
+            If FileKind = 13 Then 'All Files
+                FileKind = Array.IndexOf(Extensions, LCase(System.IO.Path.GetExtension(FileName))) + 1
+            End If
+            If FileKind = 12 Then 'SWAT Results
+                Result = New SWATResult(FileName, True, Success)
+                If Success Then
+                    NewItem = New myDataItem
+                    NewItem.ItemData = Result
+                    NewItem.Text = Mohid_Base.GlobalFunctions.ExtractNameFromFullPath(FileName)
+                    Me.ListDisplay.Items.Add(NewItem)
+                End If
+            ElseIf FileKind >= 1 And FileKind <= Kinds.Length Then
+                NewItem = New myDataItem(FileName, True, Kinds(FileKind - 1), Success)
+                If Success Then
+                    Me.ListDisplay.Items.Add(NewItem)
+                End If
+            Else
+                MsgBox("No layer opens this kind of file: " & FileName, MsgBoxStyle.Exclamation, "Open")
+            End If
+        Next
+
+        Call ShowAnimators()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the layer, whole, into a new file.
+    ''' </summary>
+    Public Sub SaveLayerAs(ByVal DisplayItem As myDataItem, ByVal FileName As String)
+        DisplayItem.SaveData(False, New Mohid_Base.OutData(FileName))
+    End Sub
+
+    Public Sub ShowProperties(ByVal DisplayItem As myDataItem)
+        If TypeOf DisplayItem.ItemData Is SWATResult Then
+            CType(DisplayItem.ItemData, SWATResult).ShowDialog()
+        Else
+            DisplayItem.ShowMyProperties()
+        End If
+    End Sub
+
+    Public Sub RemoveLayer(ByVal DisplayItem As myDataItem)
+        Me.ListDisplay.Items.Remove(DisplayItem)
+        DisplayItem.Dispose()
+        Call ShowAnimators()
+    End Sub
+
+    ''' <summary>
+    ''' Fills a tool's list with clones of the display's layers of one kind.
+    ''' </summary>
+    Public Sub FillList(ByVal List As ListView, ByVal Kind As myDataItem.ObjectTypes)
+        Dim DisplayItem As myDataItem
+        For Each DisplayItem In Me.ListDisplay.Items
+            ' A SWAT result is no myDataItem kind: its ItemType reads as the default, XYZPoints.
+            If DisplayItem.ItemType = Kind And Not TypeOf DisplayItem.ItemData Is SWATResult Then
+                List.Items.Add(CType(DisplayItem.Clone(), myDataItem))
+            End If
+        Next
+    End Sub
+
+    Private Sub DisplayListMenuProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuProperties.Click
+        If Me.ListDisplay.SelectedItems.Count > 0 Then
+            Me.ShowProperties(Me.ListDisplay.SelectedItems(0))
+        End If
+    End Sub
+
+    Private Sub DisplayListMenuRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuRemove.Click
+        If Me.ListDisplay.SelectedItems.Count > 0 Then
+            Me.RemoveLayer(Me.ListDisplay.SelectedItems(0))
+        End If
+    End Sub
+
+#End Region
+
+#Region " Project "
+
+    ''' <summary>
+    ''' The legend block, then one block a layer: FILENAME, TYPE and CHECKED, and the layer's
+    ''' settings one block in. SWAT results have no TYPE and are not kept.
+    ''' </summary>
+    Public Sub SaveProject(ByVal FileName As String)
+        Dim ProjectFile As New Mohid_Base.OutData(FileName)
+        Dim DisplayItem As myDataItem
+
+        ProjectFile.WriteDataLine("<begin_legend>")
+        ProjectFile.WriteDataLine("<<begin_legend_settings>>")
+        Me.Legend.SaveSettings(ProjectFile)
+        ProjectFile.WriteDataLine("<<end_legend_settings>>")
+        ProjectFile.WriteDataLine("<end_legend>")
+
+        For Each DisplayItem In Me.ListDisplay.Items
+            If Not TypeOf DisplayItem.ItemData Is SWATResult Then
+                ProjectFile.WriteDataLine("<begin_item>")
+                ProjectFile.WriteDataLine("FILENAME", DisplayItem.ItemFile)
+                ProjectFile.WriteDataLine("TYPE", CInt(DisplayItem.ItemType))
+                ProjectFile.WriteDataLine("CHECKED", DisplayItem.Checked)
+                ProjectFile.WriteDataLine("<<begin_item_settings>>")
+                DisplayItem.SaveSettings(ProjectFile)
+                ProjectFile.WriteDataLine("<<end_item_settings>>")
+                ProjectFile.WriteDataLine("<end_item>")
+            End If
+        Next
+        ProjectFile.Finish()
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the display's layers with the project's. A layer whose file fails is left out.
+    ''' </summary>
+    Public Sub OpenProject(ByVal FileName As String)
+        Dim ProjectFile As New Mohid_Base.EnterData(FileName)
+        Dim BlockFound As Boolean
+        Dim LayerFile As String
+        Dim LayerType As Integer
+        Dim LayerChecked As Boolean
+        Dim Success As Boolean
+        Dim NewItem As myDataItem
+
+        Me.ListDisplay.Items.Clear()
+
+        ProjectFile.ExtractBlockFromBuffer("<begin_legend>", "<end_legend>", BlockFound)
+        If BlockFound Then
+            ProjectFile.ExtractBlockFromBlock("<<begin_legend_settings>>", "<<end_legend_settings>>", BlockFound)
+            Me.Legend.LoadSettings(ProjectFile)
+        End If
+
+        Do
+            ProjectFile.ExtractBlockFromBuffer("<begin_item>", "<end_item>", BlockFound)
+            If Not BlockFound Then Exit Do
+            LayerFile = ""
+            LayerType = 0
+            LayerChecked = True
+            ProjectFile.GetDataStr("FILENAME", LayerFile, 2)
+            ProjectFile.GetDataInteger("TYPE", LayerType, 2)
+            ProjectFile.GetDataLog("CHECKED", LayerChecked, 2)
+            Success = False
+            NewItem = New myDataItem(LayerFile, True, LayerType, Success)
+            If Success Then
+                ProjectFile.ExtractBlockFromBlock("<<begin_item_settings>>", "<<end_item_settings>>", BlockFound)
+                NewItem.LoadSettings(ProjectFile)
+                NewItem.Checked = LayerChecked
+                Me.ListDisplay.Items.Add(NewItem)
+            End If
+        Loop
+
+        Call ShowAnimators()
+    End Sub
+
+#End Region
+
+#Region " Animator "
+
+    ''' <summary>
+    ''' The layers that step in time: HDF results and SWAT results.
+    ''' </summary>
+    Private Function TimeLayers() As ArrayList
+        Dim Layers As New ArrayList
+        Dim DisplayItem As myDataItem
+        For Each DisplayItem In Me.ListDisplay.Items
+            If TypeOf DisplayItem.ItemData Is HDFFile Or TypeOf DisplayItem.ItemData Is SWATResult Then
+                Layers.Add(DisplayItem.ItemData)
+            End If
+        Next
+        Return Layers
+    End Function
+
+    Private Sub ShowAnimators()
+        Dim HaveTime As Boolean = Me.TimeLayers.Count > 0
+        Me.PanelAnimator.Visible = HaveTime
+        Me.PanelAnimatorIDX.Visible = HaveTime
+    End Sub
+
+    ''' <summary>
+    ''' The last instant of the layer at or before ActualTime (the first when ActualTime is earlier).
+    ''' </summary>
+    Private Function InstantIndex(ByVal Layer As Object, ByVal ActualTime As Date) As Integer
+        Dim Idx As Integer = 1
+        While Idx < Layer.NumberOfInstants AndAlso CDate(Layer.TimeInstant(Idx + 1)) <= ActualTime
+            Idx = Idx + 1
+        End While
+        Return Idx
+    End Function
+
+    ''' <summary>
+    ''' Shows ActualDate: a SWAT result recolours for its instant at that date (HDF results are read
+    ''' by date by the renderer).
+    ''' </summary>
+    Private Sub ShowDate()
+        Dim Layer As Object
+        Dim Instant As Date
+        For Each Layer In Me.TimeLayers
+            If TypeOf Layer Is SWATResult AndAlso Layer.NumberOfInstants > 0 Then
+                ' Reading the instant recolours the subbasins
+                Instant = Layer.TimeInstant(Me.InstantIndex(Layer, Me.ActualDate.Value))
+            End If
+        Next
+        Me.StatusBarTime.Text = Format(Me.ActualDate.Value, "dd-MMM-yyyy HH:mm:ss")
+        Me.OpenGLView.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Shows instant txtActualIdx of every time layer; the status bar shows the first one's date.
+    ''' </summary>
+    Private Sub ShowIndex()
+        Dim Layer As Object
+        Dim Instant As Date
+        Dim First As Boolean = True
+        For Each Layer In Me.TimeLayers
+            If Layer.NumberOfInstants > 0 Then
+                Instant = Layer.TimeInstant(CInt(Me.txtActualIdx.Text))
+                If First Then
+                    Me.StatusBarTime.Text = Format(Instant, "dd-MMM-yyyy HH:mm:ss")
+                    First = False
+                End If
+            End If
+        Next
+        Me.OpenGLView.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Start and end dates: the first and last instants over the time layers.
+    ''' </summary>
+    Friend Sub FindDates()
+        Dim Layer As Object
+        Dim Found As Boolean = False
+        Dim FirstInstant, LastInstant As Date
+        For Each Layer In Me.TimeLayers
+            If Layer.NumberOfInstants > 0 Then
+                FirstInstant = Layer.TimeInstant(1)
+                LastInstant = Layer.TimeInstant(Layer.NumberOfInstants)
+                If Not Found Or FirstInstant < Me.StartDate.Value Then Me.StartDate.Value = FirstInstant
+                If Not Found Or LastInstant > Me.EndDate.Value Then Me.EndDate.Value = LastInstant
+                Found = True
+            End If
+        Next
+        If Found Then Me.RewindDate()
+    End Sub
+
+    Friend Sub RewindDate()
+        Me.ActualDate.Value = Me.StartDate.Value
+        Call ShowDate()
+    End Sub
+
+    ''' <summary>
+    ''' Moves ActualDate txtDT seconds forward or back. A step that would leave Start..End is not
+    ''' taken: returns False and the date stays.
+    ''' </summary>
+    Friend Function StepDate(ByVal Forward As Boolean) As Boolean
+        Dim NewDate As Date
+        If Forward Then
+            NewDate = Me.ActualDate.Value.AddSeconds(Val(Me.txtDT.Text))
+        Else
+            NewDate = Me.ActualDate.Value.AddSeconds(-Val(Me.txtDT.Text))
+        End If
+        If NewDate > Me.EndDate.Value Or NewDate < Me.StartDate.Value Then
+            Return False
+        End If
+        Me.ActualDate.Value = NewDate
+        Call ShowDate()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Index range: 1 to the largest number of instants of the time layers.
+    ''' </summary>
+    Friend Sub FindIndexes()
+        Dim Layer As Object
+        Dim MaxIndex As Integer = 0
+        For Each Layer In Me.TimeLayers
+            MaxIndex = Math.Max(MaxIndex, CInt(Layer.NumberOfInstants))
+        Next
+        If MaxIndex > 0 Then
+            Me.LabelMinIDX.Text = "1"
+            Me.LabelMaxIDX.Text = MaxIndex.ToString
+            Me.txtStartIdx.Text = "1"
+            Me.txtEndIdx.Text = MaxIndex.ToString
+            Me.RewindIndex()
+        End If
+    End Sub
+
+    Friend Sub RewindIndex()
+        Me.txtActualIdx.Text = Me.txtStartIdx.Text
+        Call ShowIndex()
+    End Sub
+
+    ''' <summary>
+    ''' Moves txtActualIdx txtStepIndex forward or back; a step that would leave Start..End is not
+    ''' taken (returns False).
+    ''' </summary>
+    Friend Function StepIndex(ByVal Forward As Boolean) As Boolean
+        Dim NewIndex As Integer
+        If Forward Then
+            NewIndex = CInt(Me.txtActualIdx.Text) + CInt(Me.txtStepIndex.Text)
+        Else
+            NewIndex = CInt(Me.txtActualIdx.Text) - CInt(Me.txtStepIndex.Text)
+        End If
+        If NewIndex > CInt(Me.txtEndIdx.Text) Or NewIndex < CInt(Me.txtStartIdx.Text) Then
+            Return False
+        End If
+        Me.txtActualIdx.Text = NewIndex.ToString
+        Call ShowIndex()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Plays the animation from its start, one step every txtDTFrames (txtDTFramesIDX) ms.
+    ''' </summary>
+    Friend Sub RenderAll(ByVal ByIndex As Boolean)
+        Me.AnimateByIndex = ByIndex
+        If ByIndex Then
+            Me.RewindIndex()
+            Me.Timer1.Interval = CInt(Me.txtDTFramesIDX.Text)
+        Else
+            Me.RewindDate()
+            Me.Timer1.Interval = CInt(Me.txtDTFrames.Text)
+        End If
+        Me.Timer1.Start()
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim Moved As Boolean
+        If Me.AnimateByIndex Then
+            Moved = Me.StepIndex(True)
+        Else
+            Moved = Me.StepDate(True)
+        End If
+        If Not Moved Then Me.Timer1.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Writes one image of the view a step, from the start to the end: FileName with _0001, _0002...
+    ''' before its extension (.bmp a bitmap, else JPEG). Returns the number of images.
+    ''' </summary>
+    Friend Function SaveAnimation(ByVal FileName As String, ByVal ByIndex As Boolean) As Integer
+        Dim Frame As Integer = 0
+        Dim Moved As Boolean = True
+        If ByIndex Then
+            Me.RewindIndex()
+        Else
+            Me.RewindDate()
+        End If
+        While Moved
+            Frame = Frame + 1
+            Call SaveView(System.IO.Path.ChangeExtension(FileName, Nothing) & "_" & Format(Frame, "0000") & System.IO.Path.GetExtension(FileName))
+            If ByIndex Then
+                Moved = Me.StepIndex(True)
+            Else
+                Moved = Me.StepDate(True)
+            End If
+        End While
+        Return Frame
+    End Function
+
+    ''' <summary>
+    ''' The view (the renderer's stand-in) as an image.
+    ''' </summary>
+    Private Sub SaveView(ByVal FileName As String)
+        Dim View As New Bitmap(Me.OpenGLView.Width, Me.OpenGLView.Height)
+        Me.OpenGLView.DrawToBitmap(View, New Rectangle(0, 0, View.Width, View.Height))
+        If LCase(System.IO.Path.GetExtension(FileName)) = ".bmp" Then
+            View.Save(FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+        Else
+            View.Save(FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End If
+        View.Dispose()
+    End Sub
+
+    Private Sub btnFindDates_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindDates.Click
+        Me.FindDates()
+    End Sub
+
+    Private Sub btnRewind_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRewind.Click
+        Me.RewindDate()
+    End Sub
+
+    Private Sub btnBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBack.Click
+        Me.StepDate(False)
+    End Sub
+
+    Private Sub btnForw_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnForw.Click
+        Me.StepDate(True)
+    End Sub
+
+    Private Sub btnRenderAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRenderAll.Click
+        Me.RenderAll(False)
+    End Sub
+
+    Private Sub btnSaveAnimation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveAnimation.Click
+        If Me.SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            Me.SaveAnimation(Me.SaveFileDialog1.FileName, False)
+        End If
+    End Sub
+
+    Private Sub btnFindIDXs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFindIDXs.Click
+        Me.FindIndexes()
+    End Sub
+
+    Private Sub btnRewindIdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRewindIdx.Click
+        Me.RewindIndex()
+    End Sub
+
+    Private Sub btnBackIdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackIdx.Click
+        Me.StepIndex(False)
+    End Sub
+
+    Private Sub btnForwIdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnForwIdx.Click
+        Me.StepIndex(True)
+    End Sub
+
+    Private Sub btnRenderAllIdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRenderAllIdx.Click
+        Me.RenderAll(True)
+    End Sub
+
+    Private Sub btnSaveAnimationIdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveAnimationIdx.Click
+        If Me.SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            Me.SaveAnimation(Me.SaveFileDialog1.FileName, True)
+        End If
+    End Sub
+
+#End Region
+
+#Region " View menu "
+
+    ''' <summary>
+    ''' Keeps the view's pan, zoom and rotation as viewport 1 or 2.
+    ''' </summary>
+    Friend Sub SetViewport(ByVal Number As Integer)
+        Me.Viewports(Number) = New Integer() {Me.ScrollXPan.Value, Me.ScrollYPan.Value, Me.ScrollZoom.Value, _
+            Me.ScrollXRot.Value, Me.ScrollYRot.Value}
+    End Sub
+
+    ''' <summary>
+    ''' Puts back viewport 1 or 2, when it was kept.
+    ''' </summary>
+    Friend Sub RestoreViewport(ByVal Number As Integer)
+        If Me.Viewports(Number) Is Nothing Then Exit Sub
+        Me.ScrollXPan.Value = Me.Viewports(Number)(0)
+        Me.ScrollYPan.Value = Me.Viewports(Number)(1)
+        Me.ScrollZoom.Value = Me.Viewports(Number)(2)
+        Me.ScrollXRot.Value = Me.Viewports(Number)(3)
+        Me.ScrollYRot.Value = Me.Viewports(Number)(4)
+        Me.OpenGLView.Invalidate()
+    End Sub
+
+    Private Sub mnuSetVP_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetVP_1.Click
+        Me.SetViewport(1)
+    End Sub
+
+    Private Sub mnuSetVP_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSetVP_2.Click
+        Me.SetViewport(2)
+    End Sub
+
+    Private Sub mnuRestVP_1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRestVP_1.Click
+        Me.RestoreViewport(1)
+    End Sub
+
+    Private Sub mnuRestVP_2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRestVP_2.Click
+        Me.RestoreViewport(2)
+    End Sub
+
+    Private Sub mnuUndoMovepoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuUndoMovepoint.Click
+        If Not Me.MovedPoint Is Nothing Then
+            Me.MovedPoint("X") = Me.MovedPointOrigin.X
+            Me.MovedPoint("Y") = Me.MovedPointOrigin.Y
+            Me.MovedPoint = Nothing
+            Me.OpenGLView.Invalidate()
+        End If
+    End Sub
+
+    Private Sub MenuEditLegendItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuEditLegendItem.Click
+        Me.Legend.ShowDialog()
+    End Sub
+
+#End Region
+
 End Class

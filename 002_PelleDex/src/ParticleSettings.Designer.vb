@@ -34,7 +34,7 @@ Partial Class ParticleSettings
         '
         'ButtonOK
         '
-        Me.ButtonOK.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ButtonOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.ButtonOK.Location = New System.Drawing.Point(69, 240)
         Me.ButtonOK.Name = "ButtonOK"
         Me.ButtonOK.TabIndex = 0

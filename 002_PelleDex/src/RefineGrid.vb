@@ -1,5 +1,5 @@
 Imports System.IO
-Imports Bradavo_Base
+Imports Mohid_Base
 
 
 Partial Public Class RefineGrid
@@ -183,7 +183,7 @@ Partial Public Class RefineGrid
 
             ' The block's lower-left local position goes through the source grid's origin and
             ' angle, and the result is written as ORIGIN.
-            Bradavo_Base.GlobalFunctions.RotateAndTranslatePoint(TempGrid.OriginX, TempGrid.OriginY, TempGrid.Angle, RotatedPoint)
+            Mohid_Base.GlobalFunctions.RotateAndTranslatePoint(TempGrid.OriginX, TempGrid.OriginY, TempGrid.Angle, RotatedPoint)
 
             'Extract new cell boundary from old grid regarding new refine grid factors
 
@@ -260,9 +260,14 @@ Partial Public Class RefineGrid
         If fi = 1 And fj = 1 Then
             Return SpatialXY(i - 1, j - 1)
         Else
+            ' Terms of weight 0 are not read: at the corner row or column past the block (fi or fj
+            ' = 1) index i or j may lie past the last corner.
             RefineXY = CType(fj - 1, Single) / CType(RefinementJ, Single)
-            auxXY_Temp1 = (1.0 - RefineXY) * SpatialXY(i - 1, j - 1) + RefineXY * SpatialXY(i - 1, j)
-            auxXY_Temp2 = (1.0 - RefineXY) * SpatialXY(i, j - 1) + RefineXY * SpatialXY(i, j)
+            auxXY_Temp1 = SpatialXY(i - 1, j - 1)
+            If fj > 1 Then auxXY_Temp1 = (1.0 - RefineXY) * SpatialXY(i - 1, j - 1) + RefineXY * SpatialXY(i - 1, j)
+            If fi = 1 Then Return auxXY_Temp1
+            auxXY_Temp2 = SpatialXY(i, j - 1)
+            If fj > 1 Then auxXY_Temp2 = (1.0 - RefineXY) * SpatialXY(i, j - 1) + RefineXY * SpatialXY(i, j)
             RefineXY = CType(fi - 1, Single) / CType(RefinementI, Single)
             auxXY_Temp3 = (1.0 - RefineXY) * auxXY_Temp1 + RefineXY * auxXY_Temp2
             XY = auxXY_Temp3

@@ -30,7 +30,7 @@ Public Class RemoveDepressions
 
         Dim CurrentItem As DataItems
 
-        Dim DataOut As New Bradavo_Base.OutData(PelleDex.lOptions.TempDir + "\Basin.dat")
+        Dim DataOut As New Mohid_Base.OutData(PelleDex.lOptions.TempDir + "\Basin.dat")
 
 
         LabelProgress.Text = "Writing Data File"

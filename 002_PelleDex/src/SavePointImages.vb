@@ -10,7 +10,7 @@ Partial Public Class SavePointImages
 
     End Sub
 
-    Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
         ' Zero or several checked collections both land here; None keeps the modal dialog open.
         If chkListXYZ.CheckedItems.Count <> 1 Then
             MsgBox("Please select one XYZ collection", MsgBoxStyle.OKOnly + MsgBoxStyle.Information, "Information")

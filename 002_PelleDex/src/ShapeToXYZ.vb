@@ -16,4 +16,62 @@ Public Class ShapeToXYZ
         AddHandler chkListShapes.SelectedIndexChanged, AddressOf chkListShapes_SelectedIndexChanged
     End Sub
 
+    ''' <summary>
+    ''' Both column combos get the columns of the selected shapefile.
+    ''' </summary>
+    Private Sub chkListShapes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If Me.chkListShapes.SelectedItems.Count = 0 Then Exit Sub
+
+        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
+        Dim Column As DataColumn
+
+        Me.ComboBoxShapeColumns.Items.Clear()
+        Me.ComboBoxShapeColumnsText.Items.Clear()
+        For Each Column In myShapes.DataTable.Columns
+            Me.ComboBoxShapeColumns.Items.Add(Column.ColumnName)
+            Me.ComboBoxShapeColumnsText.Items.Add(Column.ColumnName)
+        Next
+        Me.ComboBoxShapeColumns.SelectedIndex = 0
+        Me.ComboBoxShapeColumnsText.SelectedIndex = 0
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes one point a shape (a point itself, the centroid of a line or polygon) with Z from the
+    ''' Z column and the name from the text column.
+    ''' </summary>
+    Private Sub btnRun_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If Me.chkListShapes.SelectedItems.Count <> 1 Then
+            MsgBox("Please Select a Shapefile", 64, "Information")
+            Exit Sub
+        End If
+
+        If Me.OutputFile.File = Nothing Then
+            MsgBox("Please define the output file.", 64, "Information")
+            Exit Sub
+        End If
+
+        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
+        Dim Stream As New Mohid_Base.OutData(Me.OutputFile.File)
+        Dim Invariant As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Dim Position As Geotools.Geometries.Coordinate
+        Dim Row As DataRow
+        Dim i As Integer
+
+        Stream.WriteDataLine("<begin_xyz>")
+        For i = 0 To myShapes.Geometry.Count - 1
+            Position = myShapes.Geometry(i).Centroid.Coordinates(0)
+            Row = myShapes.DataTable.Rows(i)
+            Stream.WriteDataLine(Position.X.ToString(Invariant) & " " & Position.Y.ToString(Invariant) & " " & _
+                CSng(Row(Me.ComboBoxShapeColumns.Text)).ToString(Invariant) & " " & Row(Me.ComboBoxShapeColumnsText.Text).ToString)
+        Next
+        Stream.WriteDataLine("<end_xyz>")
+        Stream.Finish()
+
+        Me.LabelProgress.Text = "Done!"
+
+    End Sub
+
 End Class

@@ -67,7 +67,7 @@ Public Class myDataItem
             If TypeOf myObject Is DrainageNet Then
                 Return ObjectTypes.DrainageNetwork
             End If
-            If TypeOf myObject Is Animation Then
+            If TypeOf myObject Is HDFFile Then
                 Return ObjectTypes.Animation
             End If
             If TypeOf myObject Is Shapefile Then
@@ -105,8 +105,8 @@ Public Class myDataItem
             If TypeOf myObject Is DrainageNet Then
                 Return True
             End If
-            If TypeOf myObject Is Animation Then
-                Return DirectCast(myObject, Animation).ReadyToRender
+            If TypeOf myObject Is HDFFile Then
+                Return DirectCast(myObject, HDFFile).LimitsValid
             End If
             If TypeOf myObject Is Shapefile Then
                 Return True
@@ -115,8 +115,7 @@ Public Class myDataItem
     End Property
 
     ''' <summary>
-    ''' Animation exposes its extent through Limits rather than myLimits. Nothing or an unlisted
-    ''' type yields an empty RectangleF.
+    ''' Nothing or an unlisted type yields an empty RectangleF.
     ''' </summary>
     ReadOnly Property Limits() As System.Drawing.RectangleF
         Get
@@ -141,8 +140,8 @@ Public Class myDataItem
             If TypeOf myObject Is DrainageNet Then
                 Return DirectCast(myObject, DrainageNet).myLimits
             End If
-            If TypeOf myObject Is Animation Then
-                Return DirectCast(myObject, Animation).Limits
+            If TypeOf myObject Is HDFFile Then
+                Return DirectCast(myObject, HDFFile).myLimits
             End If
             If TypeOf myObject Is Shapefile Then
                 Return DirectCast(myObject, Shapefile).myLimits
@@ -163,8 +162,8 @@ Public Class myDataItem
             If TypeOf myObject Is Bathymetry Then
                 Return DirectCast(myObject, Bathymetry).Zmin
             End If
-            If TypeOf myObject Is Animation Then
-                Return DirectCast(myObject, Animation).Zmin
+            If TypeOf myObject Is HDFFile Then
+                Return DirectCast(myObject, HDFFile).Zmin
             End If
         End Get
     End Property
@@ -177,15 +176,14 @@ Public Class myDataItem
             If TypeOf myObject Is Bathymetry Then
                 Return DirectCast(myObject, Bathymetry).Zmax
             End If
-            If TypeOf myObject Is Animation Then
-                Return DirectCast(myObject, Animation).Zmax
+            If TypeOf myObject Is HDFFile Then
+                Return DirectCast(myObject, HDFFile).Zmax
             End If
         End Get
     End Property
 
     ''' <summary>
-    ''' ListViewItem.Clone builds its copy through this parameterless constructor, so it must stay
-    ''' public.
+    ''' Clone builds its copy through this parameterless constructor.
     ''' </summary>
     Public Sub New()
 
@@ -226,7 +224,7 @@ Public Class myDataItem
                 Me.myObject = New XYZPoint(FileName, LoadFile, Success)
                 Me.ImageIndex = 1
             Case ObjectTypes.Animation
-                Me.myObject = New Animation(FileName, LoadFile, Success)
+                Me.myObject = New HDFFile(FileName, LoadFile, Success)
                 Me.ImageIndex = 7
             Case ObjectTypes.ShapeFile
                 Me.myObject = New Shapefile(FileName, LoadFile, Success)
@@ -292,8 +290,8 @@ Public Class myDataItem
         If TypeOf myObject Is DrainageNet Then
             CType(Me.myObject, DrainageNet).ShowDialog()
         End If
-        If TypeOf myObject Is Animation Then
-            CType(Me.myObject, Animation).ShowDialog()
+        If TypeOf myObject Is HDFFile Then
+            CType(Me.myObject, HDFFile).ShowDialog()
         End If
         If TypeOf myObject Is Shapefile Then
             CType(Me.myObject, Shapefile).ShowDialog()
@@ -325,8 +323,8 @@ Public Class myDataItem
         If TypeOf myObject Is DrainageNet Then
             CType(Me.myObject, DrainageNet).SaveSettings(Outdata)
         End If
-        If TypeOf myObject Is Animation Then
-            CType(Me.myObject, Animation).SaveSettings(Outdata)
+        If TypeOf myObject Is HDFFile Then
+            CType(Me.myObject, HDFFile).SaveSettings(Outdata)
         End If
     End Sub
 
@@ -350,8 +348,8 @@ Public Class myDataItem
         If TypeOf myObject Is DrainageNet Then
             CType(Me.myObject, DrainageNet).LoadSettings(Enterdata)
         End If
-        If TypeOf myObject Is Animation Then
-            CType(Me.myObject, Animation).LoadSettings(Enterdata)
+        If TypeOf myObject Is HDFFile Then
+            CType(Me.myObject, HDFFile).LoadSettings(Enterdata)
         End If
     End Sub
 
@@ -362,7 +360,11 @@ Public Class myDataItem
     Public Overrides Function Clone() As Object
 
         Dim myTmp As myDataItem
-        myTmp = CType(MyBase.Clone(), myDataItem)
+        ' Mono's ListViewItem.Clone makes a plain ListViewItem, so the copy is made here.
+        myTmp = New myDataItem
+        myTmp.Text = Me.Text
+        myTmp.ImageIndex = Me.ImageIndex
+        myTmp.Checked = Me.Checked
         myTmp.myFullName = Me.myFullName
         myTmp.myObject = Me.myObject
         Return myTmp

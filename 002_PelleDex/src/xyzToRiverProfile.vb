@@ -35,6 +35,54 @@ Public Class xyzToRiverProfile
         ConvertToCrosssection()
     End Sub
 
+    ''' <summary>
+    ''' Writes one cross section block a checked XYZ file: its points as "distance z" lines,
+    ''' the distance taken in the XY plane from the file's first point, nearest first.
+    ''' </summary>
+    Private Sub ConvertToCrosssection()
+        Dim MyDisplay As OneDisplay
+        Dim OutFile As Mohid_Base.OutData
+        Dim XYZItem As ListViewItem
+        Dim XYZPoints As XYZPoint
+        Dim Row As DataRow
+        Dim Points As ArrayList
+        Dim Origin As SimplePoint
+        Dim P As SimplePoint
+
+        If chkXYZFiles.CheckedItems.Count = 0 Then
+            MsgBox("At least one XYZ file must be selected.", MsgBoxStyle.Exclamation, "Invalid option")
+            Exit Sub
+        End If
+
+        If Locations.File = Nothing Then
+            MsgBox("Please select the new file path.", MsgBoxStyle.Exclamation, "Invalid option")
+            Exit Sub
+        End If
+
+        MyDisplay = Me.Owner
+        OutFile = New Mohid_Base.OutData(Locations.File)
+
+        For Each XYZItem In chkXYZFiles.CheckedItems
+            XYZPoints = MyDisplay(XYZItem)
+            Points = New ArrayList
+            For Each Row In XYZPoints.TableVertex.Rows
+                Points.Add(New SimplePoint(Row("X"), Row("Y"), Row("Z")))
+            Next
+
+            Origin = CType(Points(0), SimplePoint)
+            quicksort(Points, Origin, 0, Points.Count)
+
+            OutFile.WriteDataLine("<BeginCrossSection>")
+            For Each P In Points
+                OutFile.WriteDataLine(Origin.CalcDistance(P).ToString(Globalization.CultureInfo.InvariantCulture) & " " & P.Z.ToString(Globalization.CultureInfo.InvariantCulture))
+            Next
+            OutFile.WriteDataLine("<EndCrossSection>")
+            OutFile.WriteBlankLine()
+        Next
+
+        OutFile.Finish()
+
+    End Sub
 
     ''' <summary>
     ''' Sorts a(left) to a(right - 1) by XY distance from origin, nearest first; right is exclusive,

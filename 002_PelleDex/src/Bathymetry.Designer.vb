@@ -1,0 +1,48 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Bathymetry
+    Inherits PelleDex.DataItems
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If components IsNot Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents LabelGridData As System.Windows.Forms.Label
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.LabelGridData = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'LabelGridData
+        '
+        Me.LabelGridData.Location = New System.Drawing.Point(312, 56)
+        Me.LabelGridData.Name = "LabelGridData"
+        Me.LabelGridData.Size = New System.Drawing.Size(336, 120)
+        Me.LabelGridData.TabIndex = 20
+        '
+        'Bathymetry
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.ClientSize = New System.Drawing.Size(658, 384)
+        Me.Controls.Add(Me.LabelGridData)
+        Me.Name = "Bathymetry"
+        Me.Text = "Grid Data"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class
