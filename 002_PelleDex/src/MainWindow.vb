@@ -62,6 +62,7 @@ Public Class MainWindow
     Private Sub ShowTool(ByVal Tool As Form)
         Tool.Owner = Me.Display
         Tool.ShowDialog()
+        Tool.Dispose()
     End Sub
 
     Private Sub mnuRefineGrid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRefineGrid.Click

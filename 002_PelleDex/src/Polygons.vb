@@ -18,46 +18,13 @@ Public Class Polygons
         Me.GISBaseLabel1.Text = Me.GISBaseLabel1.Text & " - " & Me.Text
 
         If LoadFile Then
-            Dim PolygonsFile As New EnterData(FileName)
-            Dim BlockFound As Boolean
-            Dim Values() As String
-            Dim Points As ArrayList
-            Dim NumberOfPoints As Integer
-
-            PolygonsFile.ExtractBlockFromBuffer("<beginpolygon>", "<endpolygon>", BlockFound)
-            Success = BlockFound
-            Do While BlockFound
-                Points = New ArrayList
-                For Each Line As String In PolygonsFile.BlockLines(2)
-                    Values = Line.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
-                    If Values.Length >= 2 Then Points.Add(New PointF(Val(Values(0)), Val(Values(1))))
-                Next
-                Me.PolygonList.Add(Points.ToArray(GetType(PointF)))
-                NumberOfPoints = NumberOfPoints + Points.Count
-                PolygonsFile.ExtractBlockFromBuffer("<beginpolygon>", "<endpolygon>", BlockFound)
-            Loop
-
+            Me.PolygonList = Lines.ReadPointBlocks(New EnterData(FileName), "<beginpolygon>", "<endpolygon>")
+            Success = Me.PolygonList.Count > 0
             If Not Success Then
                 MsgBox(FileName & " is not a polygons file.", MsgBoxStyle.Exclamation, "Polygons")
                 Exit Sub
             End If
-
-            Me.LimitsValid = NumberOfPoints > 0
-            If Me.LimitsValid Then
-                Dim MinX, MinY As Single
-                Dim MaxX, MaxY As Single
-                MinX = Single.MaxValue : MinY = Single.MaxValue
-                MaxX = Single.MinValue : MaxY = Single.MinValue
-                For Each Polygon As PointF() In Me.PolygonList
-                    For Each Point As PointF In Polygon
-                        MinX = Math.Min(MinX, Point.X) : MaxX = Math.Max(MaxX, Point.X)
-                        MinY = Math.Min(MinY, Point.Y) : MaxY = Math.Max(MaxY, Point.Y)
-                    Next
-                Next
-                Me.myLimits = New RectangleF(MinX, MinY, MaxX - MinX, MaxY - MinY)
-                Me.FillLimitsText()
-            End If
-            Me.LabelCount.Text = "Polygons: " & Me.PolygonList.Count & "   Points: " & NumberOfPoints
+            Me.LabelCount.Text = "Polygons: " & Me.PolygonList.Count & "   Points: " & Lines.SetLimits(Me, Me.PolygonList)
         End If
     End Sub
 
@@ -65,21 +32,7 @@ Public Class Polygons
     ''' Writes every polygon as a block, to NewFile or (NewFile Nothing) to the layer's own file.
     ''' </summary>
     Public Sub SaveData(Optional ByVal Ask As Boolean = True, Optional ByVal NewFile As OutData = Nothing)
-        If NewFile Is Nothing Then
-            If Ask Then
-                If MsgBox("Save " & Me.txtFileName.Text & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Polygons") <> MsgBoxResult.Yes Then Exit Sub
-            End If
-            NewFile = New OutData(Me.txtFileName.Text)
-        End If
-
-        For Each Polygon As PointF() In Me.PolygonList
-            NewFile.WriteDataLine("<beginpolygon>")
-            For Each Point As PointF In Polygon
-                NewFile.WriteDataLine(Str(Point.X) & " " & Str(Point.Y))
-            Next
-            NewFile.WriteDataLine("<endpolygon>")
-        Next
-        NewFile.Finish()
+        Lines.WritePointBlocks(Me, Ask, NewFile, Me.PolygonList, "<beginpolygon>", "<endpolygon>")
     End Sub
 
 End Class
