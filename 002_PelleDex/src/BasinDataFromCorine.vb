@@ -111,36 +111,14 @@ Partial Public Class BasinDataFromCorine
     ''' The code column combo gets the columns of the selected shapefile.
     ''' </summary>
     Private Sub chkListShapes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        If Me.chkListShapes.SelectedItems.Count = 0 Then Exit Sub
-
-        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
-        Dim Column As DataColumn
-
-        Me.ComboBoxShapeColumns.Items.Clear()
-        For Each Column In myShapes.DataTable.Columns
-            Me.ComboBoxShapeColumns.Items.Add(Column.ColumnName)
-        Next
-        Me.ComboBoxShapeColumns.SelectedIndex = 0
-
+        ShapeToGridData.FillShapeColumns(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumns)
     End Sub
 
     ''' <summary>
     ''' DataTable1 gets one row a distinct code of the chosen column.
     ''' </summary>
     Private Sub ComboBoxShapeColumns_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
-        Dim ShapeValue As DataRow
-        Dim NewRow As DataRow
-
-        Me.DataTable1.Clear()
-        For Each ShapeValue In myShapes.DataTable.DefaultView.ToTable(True, Me.ComboBoxShapeColumns.Text).Rows
-            NewRow = Me.DataTable1.NewRow()
-            NewRow(0) = ShapeValue(0).ToString
-            Me.DataTable1.Rows.Add(NewRow)
-        Next
-
+        ShapeToGridData.FillShapeValues(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumns, Me.DataTable1)
     End Sub
 
     ''' <summary>

@@ -23,18 +23,7 @@ Public Class ShapeToGridData
     ''' The column combo gets the columns of the selected shapefile.
     ''' </summary>
     Private Sub chkListShapes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        If Me.chkListShapes.SelectedItems.Count = 0 Then Exit Sub
-
-        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
-        Dim Column As DataColumn
-
-        Me.ComboBoxShapeColumns.Items.Clear()
-        For Each Column In myShapes.DataTable.Columns
-            Me.ComboBoxShapeColumns.Items.Add(Column.ColumnName)
-        Next
-        Me.ComboBoxShapeColumns.SelectedIndex = 0
-
+        FillShapeColumns(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumns)
     End Sub
 
     ''' <summary>
@@ -42,16 +31,41 @@ Public Class ShapeToGridData
     ''' grid value of the table, to be edited in DataGrid1.
     ''' </summary>
     Private Sub ComboBoxShapeColumns_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        FillShapeValues(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumns, Me.DataTable1)
+    End Sub
 
-        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
+    ''' <summary>
+    ''' Columns gets the columns of the shapefile selected in Shapes (also for BasinDataFromCorine).
+    ''' </summary>
+    Friend Shared Sub FillShapeColumns(ByVal Display As OneDisplay, ByVal Shapes As ListView, ByVal Columns As ComboBox)
+
+        If Shapes.SelectedItems.Count = 0 Then Exit Sub
+
+        Dim myShapes As Shapefile = Display.Item(Shapes.SelectedItems(0))
+        Dim Column As DataColumn
+
+        Columns.Items.Clear()
+        For Each Column In myShapes.DataTable.Columns
+            Columns.Items.Add(Column.ColumnName)
+        Next
+        Columns.SelectedIndex = 0
+
+    End Sub
+
+    ''' <summary>
+    ''' Table gets one row a distinct value of the chosen column (also for BasinDataFromCorine).
+    ''' </summary>
+    Friend Shared Sub FillShapeValues(ByVal Display As OneDisplay, ByVal Shapes As ListView, ByVal Columns As ComboBox, ByVal Table As DataTable)
+
+        Dim myShapes As Shapefile = Display.Item(Shapes.SelectedItems(0))
         Dim ShapeValue As DataRow
         Dim NewRow As DataRow
 
-        Me.DataTable1.Clear()
-        For Each ShapeValue In myShapes.DataTable.DefaultView.ToTable(True, Me.ComboBoxShapeColumns.Text).Rows
-            NewRow = Me.DataTable1.NewRow()
+        Table.Clear()
+        For Each ShapeValue In myShapes.DataTable.DefaultView.ToTable(True, Columns.Text).Rows
+            NewRow = Table.NewRow()
             NewRow(0) = ShapeValue(0).ToString
-            Me.DataTable1.Rows.Add(NewRow)
+            Table.Rows.Add(NewRow)
         Next
 
     End Sub
