@@ -46,7 +46,7 @@ Public Class Bathymetry
     End Sub
 
     ''' <summary>
-    ''' New grid data over FromGrid, every cell Value; no file until FileName is set and saved.
+    ''' New grid data over FromGrid, every cell Value; SaveData is given the file to write.
     ''' </summary>
     Public Sub New(ByVal FromGrid As Grid, ByVal Value As Single)
         MyBase.New()
@@ -74,22 +74,13 @@ Public Class Bathymetry
         Me.LabelGridData.Text = Me.myGrid.LabelGrid.Text & vbCrLf & "Values: " & Me.Zmin & " to " & Me.Zmax
     End Sub
 
-    Public ReadOnly Property Grid() As Grid
-        Get
-            Return Me.myGrid
-        End Get
-    End Property
-
     ''' <summary>
     ''' The file SaveData writes when given no other.
     ''' </summary>
-    Public Property FileName() As String
+    Public ReadOnly Property FileName() As String
         Get
             Return Me.txtFileName.Text
         End Get
-        Set(ByVal Value As String)
-            Me.txtFileName.Text = Value
-        End Set
     End Property
 
     Default Public Property Item(ByVal i As Integer, ByVal j As Integer) As Single

@@ -22,7 +22,6 @@ Public Class DataItems
     Public Sub New(ByVal FileName As String)
         Me.New()
         Me.txtFileName.Text = FileName
-        Me.Text = FileName
     End Sub
 
     Public Sub FillLimitsText()

@@ -20,21 +20,8 @@ Public Class ShapeToXYZ
     ''' Both column combos get the columns of the selected shapefile.
     ''' </summary>
     Private Sub chkListShapes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-
-        If Me.chkListShapes.SelectedItems.Count = 0 Then Exit Sub
-
-        Dim myShapes As Shapefile = CType(Me.Owner, OneDisplay).Item(Me.chkListShapes.SelectedItems(0))
-        Dim Column As DataColumn
-
-        Me.ComboBoxShapeColumns.Items.Clear()
-        Me.ComboBoxShapeColumnsText.Items.Clear()
-        For Each Column In myShapes.DataTable.Columns
-            Me.ComboBoxShapeColumns.Items.Add(Column.ColumnName)
-            Me.ComboBoxShapeColumnsText.Items.Add(Column.ColumnName)
-        Next
-        Me.ComboBoxShapeColumns.SelectedIndex = 0
-        Me.ComboBoxShapeColumnsText.SelectedIndex = 0
-
+        ShapeToGridData.FillShapeColumns(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumns)
+        ShapeToGridData.FillShapeColumns(Me.Owner, Me.chkListShapes, Me.ComboBoxShapeColumnsText)
     End Sub
 
     ''' <summary>

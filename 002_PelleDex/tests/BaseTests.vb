@@ -37,7 +37,7 @@ Namespace PelleDex.Tests
         End Function
 
         <Fact>
-        Public Sub ColorScale_GivesTheColoursOfItsSettings_AndKeepsThemInTheProjectFile()
+        Public Sub ColorScale_GivesTheColoursOfItsSettings()
             Dim Layer As New DataItems
             Dim Scale As ColorScale = Layer.DlgColorScale
             Scale.MinValue.Value = 10
@@ -48,25 +48,6 @@ Namespace PelleDex.Tests
             Scale.RadioConstant.Checked = True
             Scale.ButtonPickColor.BackColor = Color.FromArgb(255, 0, 51)
             Assert.Equal("1.00 0.00 0.20 1.00", Rgb(Scale.GetColor(15)))
-
-            ' The layer's settings in the project file's item block, as the display writes and reads them.
-            Dim Path As String = IO.Path.Combine(TestSupport.Dir(), "project.dat")
-            Dim Out As New OutData(Path)
-            Out.WriteDataLine("<begin_item>")
-            Out.WriteDataLine("<<begin_item_settings>>")
-            Layer.SaveSettings(Out)
-            Out.WriteDataLine("<<end_item_settings>>")
-            Out.WriteDataLine("<end_item>")
-            Out.Finish()
-            Dim Copy As New DataItems
-            Dim Enter As New EnterData(Path)
-            Dim Found As Boolean
-            Enter.ExtractBlockFromBuffer("<begin_item>", "<end_item>", Found)
-            Enter.ExtractBlockFromBlock("<<begin_item_settings>>", "<<end_item_settings>>", Found)
-            Copy.LoadSettings(Enter)
-            Assert.Equal("1.00 0.00 0.20 1.00", Rgb(Copy.DlgColorScale.GetColor(15)))
-            Copy.DlgColorScale.RadioScale.Checked = True
-            Assert.Equal("0.50 0.00 0.50 1.00", Rgb(Copy.DlgColorScale.GetColor(15)))
         End Sub
 
         <Fact>

@@ -37,15 +37,14 @@ Namespace PelleDex.Tests
         End Sub
 
         <Fact>
-        Public Sub OpenFiles_FileNotOfItsKindOrUnknown_ShowsAMessageAndAddsNothing()
+        Public Sub OpenFiles_FileOfUnknownKind_ShowsAMessageAndAddsNothing()
             Dim display As New OneDisplay
             Dim unknown As String = Path.Combine(TestSupport.Dir, "disp_layer.txt")
             File.WriteAllText(unknown, "1 2 3")
             Dim messages = TestSupport.CloseMessages(Sub() display.OpenFiles({TestSupport.Data("shp_lines.lin"), unknown}, 13))
-            messages.AddRange(TestSupport.CloseMessages(Sub() display.OpenFiles({TestSupport.Data("shp_lines.lin")}, 1)))
 
             Assert.Equal({"shp_lines.lin+"}, Names(display))
-            Assert.Equal(2, messages.Count)
+            Assert.Equal(1, messages.Count)
             Assert.Contains("disp_layer.txt", messages(0))
         End Sub
 

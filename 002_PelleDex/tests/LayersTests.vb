@@ -6,18 +6,11 @@ Namespace PelleDex.Tests
     ''' </summary>
     Public Class LayersTests
 
-        Private Shared Function Open(ByVal file As String, ByVal kind As myDataItem.ObjectTypes) As myDataItem
-            Dim ok As Boolean
-            Dim item As New myDataItem(file, True, kind, ok)
-            Assert.True(ok, file)
-            Return item
-        End Function
-
         ' Save As into a new file of the same extension, opened again as the same kind.
         Private Shared Function SaveAndReopen(ByVal item As myDataItem) As myDataItem
             Dim file As String = Path.Combine(TestSupport.Dir, "copy" & Path.GetExtension(CStr(item.ItemFile)))
             item.SaveData(False, New Mohid_Base.OutData(file))
-            Dim copy As myDataItem = Open(file, item.ItemType)
+            Dim copy As myDataItem = TestSupport.Layer(file, item.ItemType)
             Assert.Equal(item.Limits, copy.Limits)
             Return copy
         End Function
@@ -41,7 +34,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub XYZPoints_ReadAllBlocksSaveAsAndSettings()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_points.xyz"), myDataItem.ObjectTypes.XYZPoints)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_points.xyz"), myDataItem.ObjectTypes.XYZPoints)
             Dim points As XYZPoint = item.ItemData
             Assert.Equal(3, points.TableVertex.Rows.Count)
             Assert.Equal("Quay North", points.PointName(0))
@@ -63,7 +56,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub Lines_ReadTwoColumnsOfEachLineAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_lines.lin"), myDataItem.ObjectTypes.Lines)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_lines.lin"), myDataItem.ObjectTypes.Lines)
             Dim lines As Lines = item.ItemData
             Assert.Equal(2, lines.Polylines.Count)
             Assert.Equal({New PointF(0, 0), New PointF(3, 4)}, lines.Polylines(0))
@@ -74,7 +67,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub Polygons_KeepThePointsAsTheFileGivesThemAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_polygons.xy"), myDataItem.ObjectTypes.Polygons)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_polygons.xy"), myDataItem.ObjectTypes.Polygons)
             Dim polygons As Polygons = item.ItemData
             Assert.Equal(4, CType(polygons.PolygonList(0), PointF()).Length)
             Assert.Equal(3, CType(polygons.PolygonList(1), PointF()).Length)
@@ -84,7 +77,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub Grid_RegularGridTurnedAtItsOriginAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_grid.grd"), myDataItem.ObjectTypes.Grid)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_grid.grd"), myDataItem.ObjectTypes.Grid)
             Dim grid As Grid = item.ItemData
             Assert.Equal({1, 2, 1, 3}, {grid.ILB, grid.IUB, grid.JLB, grid.JUB})
             Assert.Equal(Grid.CoordTypes.UTM, grid.CoordType)
@@ -104,7 +97,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub Grid_CurvilinearCornersFillValueAndCellSearch()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_curvi.grd"), myDataItem.ObjectTypes.Grid)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_curvi.grd"), myDataItem.ObjectTypes.Grid)
             Dim grid As Grid = item.ItemData
             Assert.True(grid.IsCurvilinear)
             Assert.True(grid.Mapping(0, 0))
@@ -119,7 +112,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub GridData_ValuesIOuterJInnerOverItsGridAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_data.dat"), myDataItem.ObjectTypes.DataGrid)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_data.dat"), myDataItem.ObjectTypes.DataGrid)
             Dim data As Bathymetry = item.ItemData
             Assert.Equal(7.0F, data(1, 0))
             Assert.Equal({-2.0F, 7.0F}, {item.Zmin, item.Zmax})
@@ -130,7 +123,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub BackImage_ImageBesideTheFileBetweenItsCornersAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_image.img"), myDataItem.ObjectTypes.BackGroundImage)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_image.img"), myDataItem.ObjectTypes.BackGroundImage)
             Assert.Equal(2, CType(item.ItemData, BackImage).PictureBox1.Image.Width)
             Assert.Equal(RectangleF.FromLTRB(10, 20, 110, 70), item.Limits)
             SaveAndReopen(item)
@@ -138,7 +131,7 @@ Namespace PelleDex.Tests
 
         <Fact>
         Public Sub DrainageNet_NodesAndReachesTablesAndSaveAs()
-            Dim item As myDataItem = Open(TestSupport.Data("lay_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork)
+            Dim item As myDataItem = TestSupport.Layer(TestSupport.Data("lay_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork)
             Dim net As DrainageNet = item.ItemData
             Dim node As DataRow = net.DataTableNodes.Select("ID = 7")(0)
             Assert.Equal({60.0, -5.0}, {CDbl(node(1)), CDbl(node(2))})

@@ -10,21 +10,6 @@ Namespace PelleDex.Tests
 
         Private ReadOnly Display As New OneDisplay
 
-        Private Function Layer(ByVal file As String, ByVal kind As myDataItem.ObjectTypes) As myDataItem
-            Dim ok As Boolean
-            Dim item As New myDataItem(file, True, kind, ok)
-            Assert.True(ok, file)
-            Display.ListDisplay.Items.Add(item)
-            Return item
-        End Function
-
-        Private Shared Function Opened(ByVal file As String, ByVal kind As myDataItem.ObjectTypes) As Object
-            Dim ok As Boolean
-            Dim item As New myDataItem(file, True, kind, ok)
-            Assert.True(ok, file)
-            Return item.ItemData
-        End Function
-
         Private Shared Function Pick(ByVal list As ListView, ByVal item As myDataItem) As ListViewItem
             Return list.Items.Add(CType(item.Clone, myDataItem))
         End Function
@@ -73,15 +58,15 @@ Namespace PelleDex.Tests
             table.Rows.Add(211, 1.5, "A")
             table.Rows.Add(312, 2.5, "B")
             Geotools.IO.Shapefile.WriteAll(file, {Square(0, 0, 20, 10), Square(20, 0, 30, 20)}, table)
-            Return Layer(file, myDataItem.ObjectTypes.ShapeFile)
+            Return TestSupport.Layer(file, myDataItem.ObjectTypes.ShapeFile, Display)
         End Function
 
         Private Function Grid() As myDataItem
-            Return Layer(TestSupport.Data("shp_grid.grd"), myDataItem.ObjectTypes.Grid)
+            Return TestSupport.Layer(TestSupport.Data("shp_grid.grd"), myDataItem.ObjectTypes.Grid, Display)
         End Function
 
         Private Shared Function Matrix(ByVal file As String) As Single()
-            Dim data As Bathymetry = Opened(file, myDataItem.ObjectTypes.DataGrid)
+            Dim data As Bathymetry = TestSupport.Opened(file, myDataItem.ObjectTypes.DataGrid)
             Return {data.Matrix(0, 0), data.Matrix(0, 1), data.Matrix(0, 2), data.Matrix(1, 0), data.Matrix(1, 1), data.Matrix(1, 2)}
         End Function
 
@@ -100,7 +85,7 @@ Namespace PelleDex.Tests
             Dim output As String = Path.Combine(TestSupport.Dir, "outlines.xy")
             shapes.SaveFileExportLines.FilterIndex = 2
             AnswerFileDialog(shapes.SaveFileExportLines, output, Sub() Run(shapes, shapes.btnExportLine))
-            Dim outlines As Polygons = Opened(output, myDataItem.ObjectTypes.Polygons)
+            Dim outlines As Polygons = TestSupport.Opened(output, myDataItem.ObjectTypes.Polygons)
             Assert.Equal(2, outlines.PolygonList.Count)
             Assert.Equal(5, CType(outlines.PolygonList(0), PointF()).Length)
             Assert.Equal(New RectangleF(0, 0, 30, 20), outlines.myLimits)
@@ -128,7 +113,7 @@ Namespace PelleDex.Tests
                                        tool.ComboBoxShapeColumnsText.SelectedItem = "Name"
                                    End Sub)
 
-            Dim points As XYZPoint = Opened(output, myDataItem.ObjectTypes.XYZPoints)
+            Dim points As XYZPoint = TestSupport.Opened(output, myDataItem.ObjectTypes.XYZPoints)
             Assert.Equal({"10 5 1.5 A", "25 10 2.5 B"}, points.TableVertex.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r("X"), r("Y"), r("Z"), r("Name"))))
         End Sub
 
@@ -216,11 +201,11 @@ Namespace PelleDex.Tests
             Dim kinds = {myDataItem.ObjectTypes.XYZPoints, myDataItem.ObjectTypes.Polygons, myDataItem.ObjectTypes.DrainageNetwork, myDataItem.ObjectTypes.Lines}
             For k As Integer = 0 To 3
                 File.Copy(TestSupport.Data(names(k)), Path.Combine(folder, names(k)))
-                Pick(lists(k), Layer(Path.Combine(folder, names(k)), kinds(k))).Checked = True
+                Pick(lists(k), TestSupport.Layer(Path.Combine(folder, names(k)), kinds(k), Display)).Checked = True
             Next
             Run(tool, tool.ButtonOK)
 
-            Dim shapes As Func(Of String, Shapefile) = Function(name) Opened(Path.Combine(folder, name & ".shp"), myDataItem.ObjectTypes.ShapeFile)
+            Dim shapes As Func(Of String, Shapefile) = Function(name) TestSupport.Opened(Path.Combine(folder, name & ".shp"), myDataItem.ObjectTypes.ShapeFile)
             Dim text As Func(Of Geometry, String) = Function(g) String.Join(" ", g.Coordinates.Select(Function(c) c.X & "," & c.Y))
             Dim points = shapes("shp_points")
             Assert.Equal("4,5", text(points.Geometry(1)))

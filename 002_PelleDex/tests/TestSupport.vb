@@ -58,6 +58,21 @@ Namespace PelleDex.Tests
         End Function
 
         ''' <summary>
+        ''' A layer opened as File > Open makes it; given a display, added to its list.
+        ''' </summary>
+        Public Function Layer(ByVal file As String, ByVal kind As myDataItem.ObjectTypes, Optional ByVal display As OneDisplay = Nothing) As myDataItem
+            Dim ok As Boolean
+            Dim item As New myDataItem(file, True, kind, ok)
+            Assert.True(ok, file)
+            If display IsNot Nothing Then display.ListDisplay.Items.Add(item)
+            Return item
+        End Function
+
+        Public Function Opened(ByVal file As String, ByVal kind As myDataItem.ObjectTypes) As Object
+            Return Layer(file, kind).ItemData
+        End Function
+
+        ''' <summary>
         ''' Path of a file of tests/data, as copied beside the test assembly.
         ''' </summary>
         Public Function Data(ByVal name As String) As String

@@ -13,14 +13,6 @@ Namespace PelleDex.Tests
             Display.Dispose()
         End Sub
 
-        ' A layer opened in the display, as File > Open adds it.
-        Private Sub Layer(ByVal file As String, ByVal kind As myDataItem.ObjectTypes)
-            Dim ok As Boolean
-            Dim item As New myDataItem(file, True, kind, ok)
-            Assert.True(ok, file)
-            Display.ListDisplay.Items.Add(item)
-        End Sub
-
         ' The tool's list filled as the Tools menu fills it; the user checks the items given.
         Private Sub Fill(ByVal list As ListView, ByVal kind As myDataItem.ObjectTypes, ParamArray ByVal checked() As Integer)
             Display.FillList(list, kind)
@@ -45,13 +37,6 @@ Namespace PelleDex.Tests
             End Try
         End Function
 
-        Private Shared Function Opened(ByVal file As String, ByVal kind As myDataItem.ObjectTypes) As Object
-            Dim ok As Boolean
-            Dim item As New myDataItem(file, True, kind, ok)
-            Assert.True(ok, file)
-            Return item.ItemData
-        End Function
-
         ' The file's lines, trimmed, blank ones left out.
         Private Shared Function Lines(ByVal file As String) As List(Of String)
             Return IO.File.ReadAllLines(file).Select(Function(l) l.Trim).Where(Function(l) l <> "").ToList
@@ -66,13 +51,13 @@ Namespace PelleDex.Tests
             tool.UpperRightJ.Value = 3
             tool.FactorI.Value = 2
             tool.NewGrid.File = output
-            Layer(TestSupport.Data("tool_grid.grd"), myDataItem.ObjectTypes.Grid)
+            TestSupport.Layer(TestSupport.Data("tool_grid.grd"), myDataItem.ObjectTypes.Grid, Display)
             Fill(tool.GridList, myDataItem.ObjectTypes.Grid, 0)
 
             Assert.Equal({"Refined grid created successfully!"}, Run(tool, tool.ButtonOK))
 
             ' Cells i 1-2, j 2-3 of a 10 m grid; i halved: YY 0..20 by 5, XX 0,10,20 from x = 10.
-            Dim fine As Grid = Opened(output, myDataItem.ObjectTypes.Grid)
+            Dim fine As Grid = TestSupport.Opened(output, myDataItem.ObjectTypes.Grid)
             Assert.Equal(4, fine.IUB)
             Assert.Equal(2, fine.JUB)
             Assert.Equal(10.0!, fine.OriginX)
@@ -89,13 +74,13 @@ Namespace PelleDex.Tests
             tool.FactorI.Value = 2
             tool.FactorJ.Value = 2
             tool.NewGrid.File = output
-            Layer(TestSupport.Data("tool_curv.grd"), myDataItem.ObjectTypes.Grid)
+            TestSupport.Layer(TestSupport.Data("tool_curv.grd"), myDataItem.ObjectTypes.Grid, Display)
             Fill(tool.GridList, myDataItem.ObjectTypes.Grid, 0)
 
             Assert.Equal({"Refined grid created successfully!"}, Run(tool, tool.ButtonOK))
 
             ' 2 x 2 cells of 10 m halved: corners every 5 m, the last at (20, 20).
-            Dim fine As Grid = Opened(output, myDataItem.ObjectTypes.Grid)
+            Dim fine As Grid = TestSupport.Opened(output, myDataItem.ObjectTypes.Grid)
             Assert.True(fine.IsCurvilinear)
             Assert.Equal(4, fine.IUB)
             Assert.Equal(New PointF(15, 5), New PointF(fine.ConnectionX(1, 3), fine.ConnectionY(1, 3)))
@@ -115,9 +100,9 @@ Namespace PelleDex.Tests
         Public Sub CreateTimeSerieLocation_WritesABlockForEachPointInsideTheGrid()
             Dim output As String = Path.Combine(TestSupport.Dir, "stations.dat")
             Dim tool As New CreateTimeSerieLocation
-            Layer(TestSupport.Data("tool_data1.dat"), myDataItem.ObjectTypes.DataGrid)
+            TestSupport.Layer(TestSupport.Data("tool_data1.dat"), myDataItem.ObjectTypes.DataGrid, Display)
             Fill(tool.chkGridDataFiles, myDataItem.ObjectTypes.DataGrid, 0)
-            Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints)
+            TestSupport.Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints, Display)
             Fill(tool.chkXYZFiles, myDataItem.ObjectTypes.XYZPoints, 0)
             tool.Locations.File = output
             tool.chkOpenFile.Checked = False
@@ -143,9 +128,9 @@ Namespace PelleDex.Tests
         Public Sub CreateDischargeLocations_TiesEachPointToTheNearestNode()
             Dim output As String = Path.Combine(TestSupport.Dir, "discharges.dat")
             Dim tool As New CreateDischargeLocations
-            Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints)
+            TestSupport.Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints, Display)
             Fill(tool.chkXYZFiles, myDataItem.ObjectTypes.XYZPoints, 0)
-            Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork)
+            TestSupport.Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork, Display)
             Fill(tool.chkDNTFiles, myDataItem.ObjectTypes.DrainageNetwork, 0)
             tool.Locations.File = output
             tool.chkOpenFile.Checked = False
@@ -161,9 +146,9 @@ Namespace PelleDex.Tests
         <Fact>
         Public Sub CreateDischargeLocations_WithoutOutputFileSaysSo()
             Dim tool As New CreateDischargeLocations
-            Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints)
+            TestSupport.Layer(TestSupport.Data("tool_points.xyz"), myDataItem.ObjectTypes.XYZPoints, Display)
             Fill(tool.chkXYZFiles, myDataItem.ObjectTypes.XYZPoints, 0)
-            Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork)
+            TestSupport.Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork, Display)
             Fill(tool.chkDNTFiles, myDataItem.ObjectTypes.DrainageNetwork, 0)
             Assert.Equal({"Please select the new file path."}, Run(tool, tool.ButtonOK))
         End Sub
@@ -179,8 +164,8 @@ Namespace PelleDex.Tests
         Public Sub GridDataOperator_AddsGridData2AboveMinimumSkippingFillValues()
             Dim file As String = GridDataCopy()
             Dim tool As New GridDataOperator
-            Layer(file, myDataItem.ObjectTypes.DataGrid)
-            Layer(TestSupport.Data("tool_data2.dat"), myDataItem.ObjectTypes.DataGrid)
+            TestSupport.Layer(file, myDataItem.ObjectTypes.DataGrid, Display)
+            TestSupport.Layer(TestSupport.Data("tool_data2.dat"), myDataItem.ObjectTypes.DataGrid, Display)
             Fill(tool.chkListGridData1, myDataItem.ObjectTypes.DataGrid, 0)
             Fill(tool.chkListGridData2, myDataItem.ObjectTypes.DataGrid, 1)
             tool.Radio2Grids.Checked = True
@@ -190,7 +175,7 @@ Namespace PelleDex.Tests
             Run(tool, tool.btnRun, DialogResult.Yes)
 
             ' 1 2 3 / 4 fill 6 plus 10 20 30 / 40 50 60: 1 is below the minimum, fill stays.
-            Dim saved As Bathymetry = Opened(file, myDataItem.ObjectTypes.DataGrid)
+            Dim saved As Bathymetry = TestSupport.Opened(file, myDataItem.ObjectTypes.DataGrid)
             Assert.Equal(New Single() {1, 22, 33, 44, -9.9E+15!, 66},
                          {saved(0, 0), saved(0, 1), saved(0, 2), saved(1, 0), saved(1, 1), saved(1, 2)})
         End Sub
@@ -200,7 +185,7 @@ Namespace PelleDex.Tests
             Dim file As String = GridDataCopy()
             Dim before As String = IO.File.ReadAllText(file)
             Dim tool As New GridDataOperator
-            Layer(file, myDataItem.ObjectTypes.DataGrid)
+            TestSupport.Layer(file, myDataItem.ObjectTypes.DataGrid, Display)
             Fill(tool.chkListGridData1, myDataItem.ObjectTypes.DataGrid, 0)
             tool.chkMinimum.Checked = True
             tool.txtMin.Text = "low"
@@ -214,14 +199,14 @@ Namespace PelleDex.Tests
         Public Sub RemoveDepressions_FillsThePit()
             Dim output As String = Path.Combine(TestSupport.Dir, "filled.dat")
             Dim tool As New RemoveDepressions
-            Layer(TestSupport.Data("tool_pit.dat"), myDataItem.ObjectTypes.DataGrid)
+            TestSupport.Layer(TestSupport.Data("tool_pit.dat"), myDataItem.ObjectTypes.DataGrid, Display)
             Fill(tool.CheckedListBox1, myDataItem.ObjectTypes.DataGrid, 0)
             tool.ReadFile1.File = output
             
             Run(tool, tool.btnRun)
 
             ' The centre 1 among 5s is raised to its rim plus the slope 0.0001; the rest stays.
-            Dim filled As Bathymetry = Opened(output, myDataItem.ObjectTypes.DataGrid)
+            Dim filled As Bathymetry = TestSupport.Opened(output, myDataItem.ObjectTypes.DataGrid)
             Assert.Equal(5.0001!, filled(1, 1))
             Assert.Equal(5.0!, filled(0, 0))
         End Sub
@@ -230,7 +215,7 @@ Namespace PelleDex.Tests
         Public Sub CreateRiverProfile_WritesTheReachesNodesWithAccumulatedDistance()
             Dim output As String = Path.Combine(TestSupport.Dir, "profile.lin")
             Dim tool As New CreateRiverProfile
-            Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork)
+            TestSupport.Layer(TestSupport.Data("tool_net.dnt"), myDataItem.ObjectTypes.DrainageNetwork, Display)
             Fill(tool.chkDNTFiles, myDataItem.ObjectTypes.DrainageNetwork, 0)
             tool.Locations.File = output
             tool.ValStartReach.Value = 1
@@ -239,7 +224,7 @@ Namespace PelleDex.Tests
             Assert.Empty(Run(tool, tool.ButtonOK))
 
             ' Nodes (0,0) (3,4) (6,8) (6,20): distances 0, 5, 10, 22.
-            Dim profile As Lines = Opened(output, myDataItem.ObjectTypes.Lines)
+            Dim profile As Lines = TestSupport.Opened(output, myDataItem.ObjectTypes.Lines)
             Assert.Equal({New PointF(0, 0), New PointF(3, 4), New PointF(6, 8), New PointF(6, 20)}, CType(profile.Polylines(0), PointF()))
             Dim text As List(Of String) = Lines(output)
             Assert.Equal({"0 0 0", "3 4 5", "6 8 10", "6 20 22"}, text.Skip(text.IndexOf("<begin_line>") + 1).Take(4))
@@ -249,7 +234,7 @@ Namespace PelleDex.Tests
         Public Sub XyzToRiverProfile_SortsThePointsByDistanceFromTheFirst()
             Dim output As String = Path.Combine(TestSupport.Dir, "section.rcs")
             Dim tool As New xyzToRiverProfile
-            Layer(TestSupport.Data("tool_section.xyz"), myDataItem.ObjectTypes.XYZPoints)
+            TestSupport.Layer(TestSupport.Data("tool_section.xyz"), myDataItem.ObjectTypes.XYZPoints, Display)
             Fill(tool.chkXYZFiles, myDataItem.ObjectTypes.XYZPoints, 0)
             tool.Locations.File = output
 

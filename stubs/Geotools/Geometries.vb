@@ -102,8 +102,6 @@ Namespace Geotools.Geometries
             If TypeOf g Is NetTopologySuite.Geometries.Point Then Return New Point(g)
             If TypeOf g Is NetTopologySuite.Geometries.LineString Then Return New LineString(g)
             If TypeOf g Is NetTopologySuite.Geometries.Polygon Then Return New Polygon(g)
-            If TypeOf g Is NetTopologySuite.Geometries.MultiPolygon Then Return New MultiPolygon(g)
-            If TypeOf g Is NetTopologySuite.Geometries.MultiLineString Then Return New MultiLineString(g)
             If TypeOf g Is NetTopologySuite.Geometries.GeometryCollection Then Return New GeometryCollection(g)
             Return New Geometry(g)
         End Function
@@ -215,22 +213,6 @@ Namespace Geotools.Geometries
         Public Overrides Function GetGeometryN(ByVal n As Integer) As Geometry
             Return Items(n)
         End Function
-    End Class
-
-    Public Class MultiPolygon
-        Inherits GeometryCollection
-
-        Friend Sub New(ByVal Inner As NetTopologySuite.Geometries.Geometry)
-            MyBase.New(Inner)
-        End Sub
-    End Class
-
-    Public Class MultiLineString
-        Inherits GeometryCollection
-
-        Friend Sub New(ByVal Inner As NetTopologySuite.Geometries.Geometry)
-            MyBase.New(Inner)
-        End Sub
     End Class
 
 End Namespace

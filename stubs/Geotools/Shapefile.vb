@@ -26,8 +26,8 @@ Namespace Geotools.IO
 
         ''' <summary>
         ''' Reads every shape of FileName (.shp beside its .shx and .dbf). Row i of Table belongs to geometry i;
-        ''' one column a .dbf field, of its name: text as String, numbers as Double, dates as Date, logicals as
-        ''' Boolean, empty values as DBNull.
+        ''' one column a .dbf field, of its name: numbers as Double, the others as String, empty values
+        ''' as DBNull.
         ''' </summary>
         Public Shared Function ReadAll(ByVal FileName As String, ByRef Header As ShapefileHeader, ByRef Table As DataTable) As GeometryCollection
             Dim Shapes As New List(Of Geometry)
@@ -53,10 +53,6 @@ Namespace Geotools.IO
             Select Case FieldType
                 Case DbfType.Numeric, DbfType.Float
                     Return GetType(Double)
-                Case DbfType.Date
-                    Return GetType(Date)
-                Case DbfType.Logical
-                    Return GetType(Boolean)
                 Case Else
                     Return GetType(String)
             End Select

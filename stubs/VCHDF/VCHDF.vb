@@ -75,27 +75,21 @@ Namespace Global
 #Region " Handle table "
         Private Shared Function Wrap(ByVal hid As Long) As Integer
             If hid < 0 Then Return -1
-            SyncLock HandleTable
-                Dim h As Integer = NextHandle
-                NextHandle += 1
-                HandleTable.Add(h, hid)
-                Return h
-            End SyncLock
+            Dim h As Integer = NextHandle
+            NextHandle += 1
+            HandleTable.Add(h, hid)
+            Return h
         End Function
 
         Private Shared Function Hid(ByVal h As Integer) As Long
-            SyncLock HandleTable
-                Dim value As Long
-                If HandleTable.TryGetValue(h, value) Then Return value
-            End SyncLock
+            Dim value As Long
+            If HandleTable.TryGetValue(h, value) Then Return value
             Return h
         End Function
 
         Private Shared Function Release(ByVal h As Integer, ByVal status As Integer) As Integer
             If status >= 0 Then
-                SyncLock HandleTable
-                    HandleTable.Remove(h)
-                End SyncLock
+                HandleTable.Remove(h)
             End If
             Return status
         End Function
