@@ -84,7 +84,7 @@ Partial Public Class CreateDischargeLocations
 
         DischargeFile.Finish()
 
-        If chkOpenFile.Checked Then Process.Start(Locations.File)
+        If chkOpenFile.Checked Then Process.Start("xdg-open", Locations.File)
 
     End Sub
 

@@ -59,7 +59,7 @@ Public Class CreateTimeSerieLocation
 
         TimeSerieLocationFile.Finish()
 
-        If chkOpenFile.Checked Then Process.Start(Locations.File)
+        If chkOpenFile.Checked Then Process.Start("xdg-open", Locations.File)
 
     End Sub
 
@@ -216,13 +216,13 @@ Public Class CreateTimeSerieLocation
     End Function
 
     ''' <summary>
-    ''' Takes zero-based indices and accepts ILB - 1 through IUB. For example, ILB = 1 and IUB = 10
-    ''' accept 0 to 10.
+    ''' Takes zero-based indices and accepts ILB - 1 through IUB - 1. For example, ILB = 1 and IUB = 10
+    ''' accept 0 to 9.
     ''' </summary>
     Private Function InsideGridBounds(ByVal Grid As Bathymetry, ByVal i As Integer, ByVal j As Integer) As Boolean
         InsideGridBounds = True
 
-        If i > Grid.IUB Then
+        If i > Grid.IUB - 1 Then
             InsideGridBounds = False
         End If
         If i < Grid.ILB - 1 Then
@@ -231,7 +231,7 @@ Public Class CreateTimeSerieLocation
         If j < Grid.JLB - 1 Then
             InsideGridBounds = False
         End If
-        If j > Grid.JUB Then
+        If j > Grid.JUB - 1 Then
             InsideGridBounds = False
         End If
     End Function

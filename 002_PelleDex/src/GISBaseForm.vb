@@ -15,8 +15,8 @@ Public Class GISBaseForm
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        ' Opens the stored address through the shell.
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString)
+        ' Opens the stored address through the desktop's opener.
+        System.Diagnostics.Process.Start("xdg-open", e.Link.LinkData.ToString)
     End Sub
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click

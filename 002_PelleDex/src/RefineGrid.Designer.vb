@@ -76,7 +76,7 @@ Partial Public Class RefineGrid
         Me.GridList.Size = New System.Drawing.Size(312, 97)
         Me.GridList.SmallImageList = Me.ImageListIcons
         Me.GridList.TabIndex = 0
-        Me.GridList.View = System.Windows.Forms.View.Details
+        Me.GridList.View = System.Windows.Forms.View.List
         '
         'GroupGrids
         '

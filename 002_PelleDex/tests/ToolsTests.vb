@@ -43,7 +43,7 @@ Namespace PelleDex.Tests
         End Function
 
         <Fact>
-        Public Sub RefineGrid_RefinesTheChosenCellsIntoANewGrid()
+        Public Sub RefineGrid_RefinesTheChosenCellsOfTheGridTickedInItsList()
             Dim output As String = Path.Combine(TestSupport.Dir, "fine.grd")
             Dim tool As New RefineGrid
             tool.LowerLeftJ.Value = 2
@@ -52,7 +52,13 @@ Namespace PelleDex.Tests
             tool.FactorI.Value = 2
             tool.NewGrid.File = output
             TestSupport.Layer(TestSupport.Data("tool_grid.grd"), myDataItem.ObjectTypes.Grid, Display)
-            Fill(tool.GridList, myDataItem.ObjectTypes.Grid, 0)
+            Fill(tool.GridList, myDataItem.ObjectTypes.Grid)
+            ' The user ticks the grid where the list draws it.
+            AddHandler tool.Shown, Sub()
+                                       Dim drawn As Rectangle = tool.GridList.Items(0).Bounds
+                                       Dim ticked As ListViewItem = tool.GridList.GetItemAt(drawn.X + drawn.Width \ 2, drawn.Y + drawn.Height \ 2)
+                                       If ticked IsNot Nothing Then ticked.Checked = True
+                                   End Sub
 
             Assert.Equal({"Refined grid created successfully!"}, Run(tool, tool.ButtonOK))
 
@@ -122,6 +128,28 @@ Namespace PelleDex.Tests
                          text.Skip(text.IndexOf("NAME : P1")).Take(6))
             Assert.Equal({"LOCALIZATION_I : 2", "LOCALIZATION_J : 3"}, text.Skip(p2 + 1).Take(2))
             Assert.Equal({"CENTER_CELL_X : 25", "CENTER_CELL_Y : 15"}, text.Skip(p2 + 4).Take(2))
+        End Sub
+
+        <Fact>
+        Public Sub CreateTimeSerieLocation_AlternativeLocations_AtTheLastColumnWritesTheDeeperNeighbours()
+            Dim output As String = Path.Combine(TestSupport.Dir, "stations.dat")
+            Dim points As String = Path.Combine(TestSupport.Dir, "q.xyz")
+            IO.File.WriteAllLines(points, {"<begin_xyz>", "25 5 1 Q", "<end_xyz>"})
+            Dim tool As New CreateTimeSerieLocation
+            TestSupport.Layer(TestSupport.Data("tool_data1.dat"), myDataItem.ObjectTypes.DataGrid, Display)
+            Fill(tool.chkGridDataFiles, myDataItem.ObjectTypes.DataGrid, 0)
+            TestSupport.Layer(points, myDataItem.ObjectTypes.XYZPoints, Display)
+            Fill(tool.chkXYZFiles, myDataItem.ObjectTypes.XYZPoints, 0)
+            tool.Locations.File = output
+            tool.chkOpenFile.Checked = False
+            tool.chkFindAlternativeLocations.Checked = True
+            tool.MinimumDepth.Value = 3.5
+
+            ' Q (25, 5) in cell (1, 3), 3 deep; of its neighbours in the grid only (2, 3), 6 deep, is deeper.
+            Assert.Empty(Run(tool, tool.ButtonOK))
+            Dim text As List(Of String) = Lines(output)
+            Assert.Equal({"NAME : Q_North", "LOCALIZATION_I : 2", "LOCALIZATION_J : 3"}, text.Skip(text.IndexOf("<BeginTimeSerie>") + 1).Take(3))
+            Assert.Single(text.Where(Function(l) l = "<BeginTimeSerie>"))
         End Sub
 
         <Fact>
