@@ -47,6 +47,13 @@ Public Class DataItems
         End If
     End Sub
 
+    ''' <summary>
+    ''' The layer's colours follow DlgColorScale again, as after its OK.
+    ''' </summary>
+    Public Sub ApplyColorScale()
+        RaiseEvent EventUpdateColors()
+    End Sub
+
     Private Sub DlgColorScaleIndicator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DlgColorScaleIndicator.Click
         If Me.DlgColorScale.ShowDialog() = DialogResult.OK Then
             RaiseEvent EventUpdateColors()

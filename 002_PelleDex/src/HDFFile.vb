@@ -428,6 +428,13 @@ Public Class HDFFile
     End Sub
 
     ''' <summary>
+    ''' A new colour scale recolours the colour data already calculated.
+    ''' </summary>
+    Private Sub UpdateColors() Handles MyBase.EventUpdateColors
+        If Me.HaveColor Then Call CalculateColorMatrixes()
+    End Sub
+
+    ''' <summary>
     ''' One date per time dataset: year, month, day, hour, minute and second.
     ''' </summary>
     Private Sub CalculateTimeStrings()
@@ -711,6 +718,12 @@ Public Class HDFFile
                 Return False
             End If
             Return True
+        End Get
+    End Property
+
+    Public ReadOnly Property HaveTime() As Boolean
+        Get
+            Return Dates.Count > 0
         End Get
     End Property
 

@@ -779,6 +779,12 @@ Partial Public Class OneDisplay
     Private MovedPointOrigin As PointF
 
     ''' <summary>
+    ''' The map area the view shows, set by Zoom to Selected and Zoom to Checked (ViewAreaSet).
+    ''' </summary>
+    Friend ViewArea As RectangleF
+    Private ViewAreaSet As Boolean
+
+    ''' <summary>
     ''' Render All plays the index animator when True, else the date animator.
     ''' </summary>
     Private AnimateByIndex As Boolean
@@ -856,6 +862,10 @@ Partial Public Class OneDisplay
     ''' Writes the layer, whole, into a new file.
     ''' </summary>
     Public Sub SaveLayerAs(ByVal DisplayItem As myDataItem, ByVal FileName As String)
+        If TypeOf DisplayItem.ItemData Is HDFFile Or TypeOf DisplayItem.ItemData Is Shapefile Or TypeOf DisplayItem.ItemData Is SWATResult Then
+            MsgBox("This kind of layer is not saved as a new file: " & DisplayItem.Text, MsgBoxStyle.Exclamation, "Save Layer As")
+            Exit Sub
+        End If
         DisplayItem.SaveData(False, New Mohid_Base.OutData(FileName))
     End Sub
 
@@ -865,6 +875,8 @@ Partial Public Class OneDisplay
         Else
             DisplayItem.ShowMyProperties()
         End If
+        ' An HDF result steps once its properties give it time instants.
+        Call ShowAnimators()
     End Sub
 
     Public Sub RemoveLayer(ByVal DisplayItem As myDataItem)
@@ -890,6 +902,75 @@ Partial Public Class OneDisplay
         If Me.ListDisplay.SelectedItems.Count > 0 Then
             Me.ShowProperties(Me.ListDisplay.SelectedItems(0))
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The selected layers that carry a value range (XYZ points, grid data, HDF results with colour
+    ''' data) get one colour scale, from the lowest Zmin to the highest Zmax, and recolour.
+    ''' </summary>
+    Private Sub DisplayListMenuMergeColorScales_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuMergeColorScales.Click
+        Dim Layers As New ArrayList
+        Dim DisplayItem As myDataItem
+        Dim Layer As DataItems
+        Dim Min, Max As Single
+        For Each DisplayItem In Me.ListDisplay.SelectedItems
+            If DisplayItem.ValidLimit And (TypeOf DisplayItem.ItemData Is XYZPoint Or TypeOf DisplayItem.ItemData Is Bathymetry _
+                Or (TypeOf DisplayItem.ItemData Is HDFFile AndAlso CType(DisplayItem.ItemData, HDFFile).HaveColor)) Then
+                If Layers.Count = 0 Or DisplayItem.Zmin < Min Then Min = DisplayItem.Zmin
+                If Layers.Count = 0 Or DisplayItem.Zmax > Max Then Max = DisplayItem.Zmax
+                Layers.Add(DisplayItem.ItemData)
+            End If
+        Next
+        For Each Layer In Layers
+            Layer.DlgColorScale.MinValue.Value = Min
+            Layer.DlgColorScale.MaxValue.Value = Max
+            Layer.ApplyColorScale()
+        Next
+        Me.OpenGLView.Invalidate()
+    End Sub
+
+    Private Sub DisplayListMenuZoomToSelected_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuZoomToSelected.Click
+        If Me.ListDisplay.SelectedItems.Count > 0 Then
+            Me.ZoomTo(New myDataItem() {Me.ListDisplay.SelectedItems(0)})
+        End If
+    End Sub
+
+    Private Sub DisplayListMenuZoomToChecked_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuZoomToChecked.Click
+        Me.ZoomTo(Me.ListDisplay.CheckedItems)
+    End Sub
+
+    ''' <summary>
+    ''' The view shows the union of the limits of the layers whose limits are valid; with none it
+    ''' stays as it is.
+    ''' </summary>
+    Private Sub ZoomTo(ByVal Layers As IEnumerable)
+        Dim DisplayItem As myDataItem
+        Dim Found As Boolean = False
+        For Each DisplayItem In Layers
+            If DisplayItem.ValidLimit Then
+                If Found Then
+                    Me.ViewArea = RectangleF.Union(Me.ViewArea, DisplayItem.Limits)
+                Else
+                    Me.ViewArea = DisplayItem.Limits
+                End If
+                Found = True
+            End If
+        Next
+        If Found Then
+            Me.ViewAreaSet = True
+            Me.OpenGLView.Invalidate()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The Coordinates panel shows the map x and y under the mouse: the view spans ViewArea, y
+    ''' upward. Before any zoom the panel stays as it is.
+    ''' </summary>
+    Private Sub OpenGLView_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OpenGLView.MouseMove
+        If Not Me.ViewAreaSet Then Exit Sub
+        Dim X As Single = Me.ViewArea.Left + e.X / Me.OpenGLView.Width * Me.ViewArea.Width
+        Dim Y As Single = Me.ViewArea.Bottom - e.Y / Me.OpenGLView.Height * Me.ViewArea.Height
+        Me.StatusBarCoordinates.Text = "X = " & Format(X, "0.00") & "  Y = " & Format(Y, "0.00")
     End Sub
 
     Private Sub DisplayListMenuRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DisplayListMenuRemove.Click
@@ -961,7 +1042,9 @@ Partial Public Class OneDisplay
             ProjectFile.GetDataInteger("TYPE", LayerType, 2)
             ProjectFile.GetDataLog("CHECKED", LayerChecked, 2)
             Success = False
-            NewItem = New myDataItem(LayerFile, True, LayerType, Success)
+            If System.IO.File.Exists(LayerFile) Then
+                NewItem = New myDataItem(LayerFile, True, LayerType, Success)
+            End If
             If Success Then
                 ProjectFile.ExtractBlockFromBlock("<<begin_item_settings>>", "<<end_item_settings>>", BlockFound)
                 NewItem.LoadSettings(ProjectFile)
@@ -978,13 +1061,13 @@ Partial Public Class OneDisplay
 #Region " Animator "
 
     ''' <summary>
-    ''' The layers that step in time: HDF results and SWAT results.
+    ''' The layers that step in time: HDF results with time instants and SWAT results.
     ''' </summary>
     Private Function TimeLayers() As ArrayList
         Dim Layers As New ArrayList
         Dim DisplayItem As myDataItem
         For Each DisplayItem In Me.ListDisplay.Items
-            If TypeOf DisplayItem.ItemData Is HDFFile Or TypeOf DisplayItem.ItemData Is SWATResult Then
+            If (TypeOf DisplayItem.ItemData Is HDFFile AndAlso CType(DisplayItem.ItemData, HDFFile).HaveTime) Or TypeOf DisplayItem.ItemData Is SWATResult Then
                 Layers.Add(DisplayItem.ItemData)
             End If
         Next

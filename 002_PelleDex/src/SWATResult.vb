@@ -42,7 +42,17 @@ Public Class SWATResult
         Me.GISBaseLabel1.Text += " - " + Me.Text
 
         If LoadFile Then
-            myGeometry = Geotools.IO.Shapefile.ReadAll(FileName, ShpHeader, DataTable)
+            Try
+                myGeometry = Geotools.IO.Shapefile.ReadAll(FileName, ShpHeader, DataTable)
+            Catch ex As Exception
+                MsgBox("The file " & FileName & " could not be read as a shapefile.", MsgBoxStyle.Exclamation, "Shapefile")
+                Success = False
+                Exit Sub
+            End Try
+            myLimits = New RectangleF(ShpHeader.Bounds.MinX, ShpHeader.Bounds.MinY, _
+                ShpHeader.Bounds.MaxX - ShpHeader.Bounds.MinX, ShpHeader.Bounds.MaxY - ShpHeader.Bounds.MinY)
+            LimitsValid = True
+            Me.FillLimitsText()
             If Not DataTable.Columns.Contains("Subbasin") Then
                 MsgBox("No Subbasin column in " & FileName, MsgBoxStyle.Exclamation, "Error")
                 Success = False

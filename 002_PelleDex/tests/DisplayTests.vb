@@ -64,6 +64,47 @@ Namespace PelleDex.Tests
         End Sub
 
         <Fact>
+        Public Sub SaveLayerAs_AKindSaveDataDoesNotWrite_SaysSoAndWritesNoFile()
+            Dim copy As String = Path.Combine(TestSupport.Dir, "disp_copy.shp")
+            Dim display As New OneDisplay
+            OpenSwat(display)
+            Dim messages = TestSupport.CloseMessages(Sub() display.SaveLayerAs(display.ListDisplay.Items(0), copy))
+            Assert.Contains("not saved as a new file", Assert.Single(messages))
+            Assert.False(File.Exists(copy))
+        End Sub
+
+        <Fact>
+        Public Sub OpenProject_ALayerFileThatIsGone_IsLeftOut()
+            Dim project As String = Path.Combine(TestSupport.Dir, "disp_project.pdx")
+            File.WriteAllLines(project, {"<begin_item>", "FILENAME : " & Path.Combine(TestSupport.Dir, "gone.xyz"), "TYPE : 0", "<end_item>",
+                                         "<begin_item>", "FILENAME : " & TestSupport.Data("tool_grid.grd"), "TYPE : 3", "<end_item>"})
+            Dim display As New OneDisplay
+            display.OpenProject(project)
+            Assert.Equal({"tool_grid.grd+"}, Names(display))
+        End Sub
+
+        <Fact>
+        Public Sub Zoom_SetsTheViewArea_AndTheMouseCoordinatesReadThroughIt()
+            Dim display As New OneDisplay
+            display.Show() ' the list selects once shown
+            display.OpenFiles({TestSupport.Data("shp_points.xyz"), TestSupport.Data("lay_points.xyz"), TestSupport.Data("tool_grid.grd")}, 13)
+            display.ListDisplay.Items(2).Checked = False
+            Dim view As Control = display.OpenGLView
+            Dim lowerRight As Action = Sub() GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                           .Invoke(view, {New MouseEventArgs(MouseButtons.None, 0, view.Width, view.Height, 0)})
+            lowerRight()
+            Assert.Equal("Coordinates", display.StatusBarCoordinates.Text) ' no zoom yet
+
+            display.DisplayListMenuZoomToChecked.PerformClick()
+            Assert.Equal(RectangleF.FromLTRB(1, 2, 110, 220.75), display.ViewArea)
+            display.ListDisplay.Items(0).Selected = True
+            display.DisplayListMenuZoomToSelected.PerformClick()
+            Assert.Equal(New RectangleF(1, 2, 3, 3), display.ViewArea)
+            lowerRight()
+            Assert.Equal("X = 4.00  Y = 2.00", display.StatusBarCoordinates.Text)
+        End Sub
+
+        <Fact>
         Public Sub FillList_GivesClonesOfTheLayersOfThatKindOnly()
             Dim display As New OneDisplay
             OpenSwat(display) ' its ItemType reads as XYZPoints, yet it is no XYZ layer

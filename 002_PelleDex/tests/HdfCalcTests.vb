@@ -6,10 +6,11 @@ Namespace PelleDex.Tests
     ''' </summary>
     Public Class HdfCalcTests
 
+        Private ReadOnly Display As New OneDisplay
+
         ' Opens the file in a display and walks its Properties window; Picks are (tab, tree path).
         Private Function Run(ByVal Name As String, ByVal Setup As Action(Of HDFFile, Animation), _
                              ByVal ParamArray Picks() As Object) As HDFFile
-            Dim Display As New OneDisplay
             Display.OpenFiles(New String() {TestSupport.Data(Name)}, 8)
             Dim Item As myDataItem = CType(Display.ListDisplay.Items(0), myDataItem)
             Dim Layer As HDFFile = CType(Item.ItemData, HDFFile)
@@ -130,6 +131,31 @@ Namespace PelleDex.Tests
             Assert.Equal(3.23!, Layer.Zmax, 4)
             Assert.NotNull(Layer.ColorMatrix2D(False, Nothing, 1))
             Assert.Null(Layer.ColorMatrix2D(True, #1/1/2020 1:00:00 AM#, 0))
+
+            ' With no time instants it does not step: the animators leave it out.
+            Display.FindDates()
+            Display.FindIndexes()
+            Assert.Equal("1", Display.LabelMaxIDX.Text)
+            Assert.Equal("", Display.StatusBarTime.Text)
+        End Sub
+
+        <Fact>
+        Public Sub MergeColorScales_GivesTheSelectedLayersTheLowestZminAndHighestZmax()
+            Dim Layer As HDFFile = Run("result2d.hdf5", Sub(L, D) L.DlgColorScale.MaxValue.Value = 3, 2, "Results/water level")
+            Display.OpenFiles(New String() {TestSupport.Data("shp_points.xyz")}, 1)
+            Dim Points As XYZPoint = CType(Display.ListDisplay.Items(1), myDataItem).ItemData
+            Display.Show() ' the list selects once shown
+            Display.ListDisplay.Items(0).Selected = True
+            Display.ListDisplay.Items(1).Selected = True
+
+            Display.DisplayListMenuMergeColorScales.PerformClick()
+
+            ' Water level 1 to 3.22, points 3.5 to 6.5: both scales 1 to 6.5.
+            For Each Scale As ColorScale In {Layer.DlgColorScale, Points.DlgColorScale}
+                Assert.Equal({1.0!, 6.5!}, {Scale.MinValue.Value, Scale.MaxValue.Value})
+            Next
+            ' Step 2 cell (1, 2) = 2.12 recoloured on the ramp 1..6.5.
+            Assert.Equal(CSng(1.12 / 5.5), Layer.ColorMatrix2D(False, Nothing, 2)(1, 2).R, 4)
         End Sub
 
     End Class

@@ -126,6 +126,7 @@ Namespace PelleDex.Tests
             Display.OpenFiles(New String() {TestSupport.Data("swat.shp")}, SwatFilter)
             Dim Swat As SWATResult = CType(Display.ListDisplay.Items(0), myDataItem).ItemData
             Assert.Equal(3, Swat.NumberOfInstants)
+            Assert.Equal(New RectangleF(0, 0, 20, 20), Swat.myLimits)
             Assert.Equal({"Flow", "Sediment"}, Swat.ComboColorBase.Items.Cast(Of String).ToArray)
 
             Assert.Equal(#1/2/2020#, CDate(Swat.TimeInstant(2)))
@@ -135,6 +136,16 @@ Namespace PelleDex.Tests
             ' Polygons hold subbasins 2, 3, 1: Flow = subbasin / 10 + (instant - 1) / 4 on a 0..1 ramp.
             Assert.Equal({0.2!, 0.3!, 0.1!}, First.Select(Function(c) CSng(Math.Round(c.R, 4))).ToArray)
             Assert.Equal({0.45!, 0.55!, 0.35!}, Second.Select(Function(c) CSng(Math.Round(c.R, 4))).ToArray)
+        End Sub
+
+        <Fact>
+        Public Sub SwatNotAShapefileIsNotAdded()
+            Dim File As String = IO.Path.Combine(TestSupport.Dir, "basins.shp")
+            IO.File.WriteAllText(File, "not a shapefile")
+            Dim Display As New OneDisplay
+            Dim Messages = TestSupport.CloseMessages(Sub() Display.OpenFiles(New String() {File}, SwatFilter))
+            Assert.Contains("could not be read as a shapefile", Assert.Single(Messages))
+            Assert.Empty(Display.ListDisplay.Items)
         End Sub
 
         <Fact>
