@@ -56,7 +56,7 @@ Public Class DataItems
 
     Private Sub DlgColorScaleIndicator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DlgColorScaleIndicator.Click
         If Me.DlgColorScale.ShowDialog() = DialogResult.OK Then
-            RaiseEvent EventUpdateColors()
+            Me.ApplyColorScale()
         End If
     End Sub
 
