@@ -11,10 +11,10 @@ namespace RaldaNor.DB_Structure
         /// <summary>
         /// 日期时间
         /// </summary>
-        private System.DateTime Data;
+        public System.DateTime Data;
         /// <summary>
         /// 数值
         /// </summary>
-        private double Value;
+        public double Value;
     }
 }
