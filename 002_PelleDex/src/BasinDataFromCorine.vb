@@ -32,6 +32,7 @@ Partial Public Class BasinDataFromCorine
         End If
 
         ReadInputFile()
+        If ReadFileGeral.File.Length = 0 Then Exit Sub
 
         If chkOverLand.Checked Then
             LabelProgress.Text = "Processing Overland Mannings"

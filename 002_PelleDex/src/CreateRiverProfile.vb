@@ -149,7 +149,17 @@ Public Class CreateRiverProfile
 
             Dim spec As String = ex.ToString
 
-            MsgBox("Internal Error" & Chr(10) & "Invalid Start / End Node Pair?", MsgBoxStyle.Information, "Information")
+            ' The file of a profile that failed is closed (a write error may fail again here) and
+            ' removed.
+            If Not Stream Is Nothing Then
+                Try
+                    Stream.Finish()
+                Catch
+                End Try
+                System.IO.File.Delete(Locations.File)
+            End If
+
+            MsgBox("Internal Error" & Chr(10) & ex.Message & Chr(10) & "Invalid Start / End Node Pair?", MsgBoxStyle.Information, "Information")
 
         End Try
 

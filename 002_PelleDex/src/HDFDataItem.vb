@@ -195,7 +195,7 @@ Public Class HDFDataItem
                         Erase dataIn3FR
                 End Select
 
-                IsLoaded = True
+                IsLoaded = status >= 0
             Case myHDF.H5T_INTEGER_VB
 
                 Select Case Me.myRank
@@ -237,7 +237,7 @@ Public Class HDFDataItem
                         Erase dataIn3FR
                 End Select
 
-                IsLoaded = True
+                IsLoaded = status >= 0
             Case Else
                 ' Other type classes, such as strings or compounds, load nothing and leave Loaded
                 ' unchanged. The handles below are still closed.
@@ -246,6 +246,7 @@ Public Class HDFDataItem
 
 
         status = myHDF.H5Sclose_VB(spaceID)
+        status = myHDF.H5Tclose_VB(TypeID)
         status = myHDF.H5Dclose_VB(DSId)
         status = myHDF.H5Gclose_VB(GroupId)
         status = myHDF.H5Fclose_VB(FileID)

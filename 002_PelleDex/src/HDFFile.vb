@@ -223,12 +223,12 @@ Public Class HDFFile
                 For J = 0 To MaxY1 Step CInt(XStep.Value)
                     Modulus(I, J) = CSng(Math.Sqrt((XVel(I, J)) ^ 2 + (YVel(I, J)) ^ 2))
                     If CheckLimitMax.Checked Then
-                        If Modulus(I, J) < CutMaximum.Value Then
+                        If Modulus(I, J) < CutMaximum.Value And Modulus(I, J) > 0 Then
                             CountVec = CountVec + 1
                         End If
                     Else
-                        ' Without a limit, only vectors of zero length are left out, so on this
-                        ' branch the division at the angle step never has a zero modulus.
+                        ' Vectors of zero length are left out on both branches, so the division at
+                        ' the angle step never has a zero modulus.
                         If Modulus(I, J) > 0 Then
                             CountVec = CountVec + 1
                         End If
@@ -242,7 +242,7 @@ Public Class HDFFile
                 For J = 0 To MaxY1 Step CInt(XStep.Value)
                     Ok = False
                     If CheckLimitMax.Checked Then
-                        If Modulus(I, J) < CutMaximum.Value Then
+                        If Modulus(I, J) < CutMaximum.Value And Modulus(I, J) > 0 Then
                             Ok = True
                         End If
                     Else

@@ -130,12 +130,13 @@ Partial Public Class RefineGrid
                             If (EndSubGrid_i <= IUB_i + 1) And (EndSubGrid_j <= JUB_j + 1) Then
 
                                 'X Y
-                                If TempGrid.Mapping(i - 1, j - 1) Then
+                                If TempGrid.Mapping(i - 1, j - 1) AndAlso (FJ = 1 OrElse TempGrid.Mapping(i - 1, j)) AndAlso _
+                                   (FI = 1 OrElse TempGrid.Mapping(i, j - 1)) AndAlso (FI = 1 OrElse FJ = 1 OrElse TempGrid.Mapping(i, j)) Then
                                     XX_out(EndSubGrid_i, EndSubGrid_j) = SubGrid(i, j, FI, FJ, TempGrid.ConnectionX, FactorJ.Value, FactorI.Value)
                                     YY_out(EndSubGrid_i, EndSubGrid_j) = SubGrid(i, j, FI, FJ, TempGrid.ConnectionY, FactorJ.Value, FactorI.Value)
                                 Else
-                                    ' A corner takes this fill value whenever Mapping of cell (i,
-                                    ' j) is false, even when its neighbouring cells are mapped.
+                                    ' A fine corner takes this fill value when a corner that
+                                    ' SubGrid weighs for it is unmapped.
                                     XX_out(EndSubGrid_i, EndSubGrid_j) = -9.9E+15F
                                     YY_out(EndSubGrid_i, EndSubGrid_j) = -9.9E+15F
                                 End If
@@ -189,15 +190,15 @@ Partial Public Class RefineGrid
 
             Dim decI, decJ As Single
 
-            decJ = TempGrid.XX(LowerLeftJ.Value - 1) - TempGrid.XX(0)
-            decI = TempGrid.YY(LowerLeftI.Value - 1) - TempGrid.YY(0)
+            decJ = TempGrid.XX(LowerLeftJ.Value - 1)
+            decI = TempGrid.YY(LowerLeftI.Value - 1)
 
             For j = LowerLeftJ.Value - 1 To UpperRightJ.Value - 1
                 For FJ = 1 To FactorJ.Value
                     ' Fine boundaries start at index 2, because index 1 holds the fixed 0 and
                     ' index 0 is never written.
                     EndSubGrid_j = CInt((j - (LowerLeftJ.Value - 1)) * FactorJ.Value + FJ + 1)
-                    ' Subtracting decJ moves the block so that its first boundary lands on XX(0).
+                    ' Subtracting decJ moves the block so that its first boundary lands on 0.
                     ' For example, XX = 0, 10, 20, 30 with lower-left J = 2, upper-right J = 3 and
                     ' FactorJ = 2 gives decJ = 10 and XX_out(2..5) = 5, 10, 15, 20.
                     XX_out(EndSubGrid_j) = TempGrid.XX(j) - decJ + (TempGrid.XX(j + 1) - TempGrid.XX(j)) * FJ / CType(FactorJ.Value, Single)

@@ -271,6 +271,7 @@ Public Class SWATResult
             Erase value
             Erase value2
 
+            status2 = HDFFile.H5Tclose_VB(datatype)
             status2 = HDFFile.H5Sclose_VB(dataspace)
             status2 = HDFFile.H5Dclose_VB(dataset_id)
 

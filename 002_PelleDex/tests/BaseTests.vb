@@ -177,6 +177,11 @@ Namespace PelleDex.Tests
                 Pair.Item2.FindForm.Close()
                 Assert.True(Opened)
             Next
+
+            ' OK (or Enter) confirms the particle settings.
+            Dim Confirmed As New ParticleSettings
+            AddHandler Confirmed.Shown, Sub() Confirmed.ButtonOK.PerformClick()
+            Assert.Equal(DialogResult.OK, Confirmed.ShowDialog())
         End Sub
 
     End Class

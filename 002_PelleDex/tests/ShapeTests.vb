@@ -193,6 +193,21 @@ Namespace PelleDex.Tests
         End Sub
 
         <Fact>
+        Public Sub BasinDataFromCorine_WithoutInputFileSaysSoAndWritesNothing()
+            Dim tool As New BasinDataFromCorine
+            tool.ReadFileGeral.File = ""
+            tool.chkOverLand.Checked = True
+            tool.OutputFileManning.File = Path.Combine(TestSupport.Dir, "manning.dat")
+            Dim shapes = Pick(tool.chkListShapes, LandUse())
+            Dim cells = Pick(tool.chkListGrids, Grid())
+            Assert.Equal({"Input file is missing"}, Run(tool, tool.btnRun, Sub()
+                                                                               shapes.Selected = True
+                                                                               cells.Selected = True
+                                                                           End Sub))
+            Assert.False(File.Exists(tool.OutputFileManning.File))
+        End Sub
+
+        <Fact>
         Public Sub ExportToShapefile_WritesAShapefileBesideEachCheckedLayer()
             Dim folder As String = TestSupport.Dir
             Dim tool As New ExportToShapefile

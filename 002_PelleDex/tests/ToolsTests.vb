@@ -42,8 +42,11 @@ Namespace PelleDex.Tests
             Return IO.File.ReadAllLines(file).Select(Function(l) l.Trim).Where(Function(l) l <> "").ToList
         End Function
 
-        <Fact>
-        Public Sub RefineGrid_RefinesTheChosenCellsOfTheGridTickedInItsList()
+        ' tool_shift.grd holds the cells of tool_grid.grd with distances from 5 and ORIGIN -5 -5.
+        <Theory>
+        <InlineData("tool_grid.grd")>
+        <InlineData("tool_shift.grd")>
+        Public Sub RefineGrid_RefinesTheChosenCellsOfTheGridTickedInItsList(ByVal source As String)
             Dim output As String = Path.Combine(TestSupport.Dir, "fine.grd")
             Dim tool As New RefineGrid
             tool.LowerLeftJ.Value = 2
@@ -51,7 +54,7 @@ Namespace PelleDex.Tests
             tool.UpperRightJ.Value = 3
             tool.FactorI.Value = 2
             tool.NewGrid.File = output
-            TestSupport.Layer(TestSupport.Data("tool_grid.grd"), myDataItem.ObjectTypes.Grid, Display)
+            TestSupport.Layer(TestSupport.Data(source), myDataItem.ObjectTypes.Grid, Display)
             Fill(tool.GridList, myDataItem.ObjectTypes.Grid)
             ' The user ticks the grid where the list draws it.
             AddHandler tool.Shown, Sub()
@@ -71,8 +74,11 @@ Namespace PelleDex.Tests
             Assert.Equal(New Single() {0, 5, 10, 15, 20}, fine.YY.Take(5).Select(Function(v) CSng(v)).ToArray)
         End Sub
 
-        <Fact>
-        Public Sub RefineGrid_RefinesACurvilinearGridUpToItsLastCorners()
+        ' tool_land.grd is tool_curv.grd with its middle corner unmapped (the fill value).
+        <Theory>
+        <InlineData("tool_curv.grd", True)>
+        <InlineData("tool_land.grd", False)>
+        Public Sub RefineGrid_RefinesACurvilinearGridUpToItsLastCorners(ByVal source As String, ByVal middleMapped As Boolean)
             Dim output As String = Path.Combine(TestSupport.Dir, "fine.grd")
             Dim tool As New RefineGrid
             tool.UpperRightI.Value = 2
@@ -80,16 +86,20 @@ Namespace PelleDex.Tests
             tool.FactorI.Value = 2
             tool.FactorJ.Value = 2
             tool.NewGrid.File = output
-            TestSupport.Layer(TestSupport.Data("tool_curv.grd"), myDataItem.ObjectTypes.Grid, Display)
+            TestSupport.Layer(TestSupport.Data(source), myDataItem.ObjectTypes.Grid, Display)
             Fill(tool.GridList, myDataItem.ObjectTypes.Grid, 0)
 
             Assert.Equal({"Refined grid created successfully!"}, Run(tool, tool.ButtonOK))
 
-            ' 2 x 2 cells of 10 m halved: corners every 5 m, the last at (20, 20).
+            ' 2 x 2 cells of 10 m halved: corners every 5 m, the last at (20, 20). A fine corner
+            ' worked out from an unmapped corner, as (15, 5) from the middle one, is unmapped too.
             Dim fine As Grid = TestSupport.Opened(output, myDataItem.ObjectTypes.Grid)
             Assert.True(fine.IsCurvilinear)
             Assert.Equal(4, fine.IUB)
-            Assert.Equal(New PointF(15, 5), New PointF(fine.ConnectionX(1, 3), fine.ConnectionY(1, 3)))
+            Assert.Equal(New RectangleF(0, 0, 20, 20), fine.myLimits)
+            Assert.Equal(middleMapped, fine.Mapping(1, 3))
+            If middleMapped Then Assert.Equal(New PointF(15, 5), New PointF(fine.ConnectionX(1, 3), fine.ConnectionY(1, 3)))
+            Assert.Equal(New PointF(0, 5), New PointF(fine.ConnectionX(1, 0), fine.ConnectionY(1, 0)))
             Assert.Equal(New PointF(20, 20), New PointF(fine.ConnectionX(4, 4), fine.ConnectionY(4, 4)))
         End Sub
 
