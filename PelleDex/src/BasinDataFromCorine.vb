@@ -42,7 +42,7 @@ Partial Public Class BasinDataFromCorine
             ' Lets the status text show before the long grid write blocks the form.
             System.Windows.Forms.Application.DoEvents()
 
-            ProcessOneGridData_2(OutputFileManning, ValDefaultManning.Value, ManningValues)
+            ProcessOneGridData(OutputFileManning, ValDefaultManning.Value, ManningValues)
 
         End If
 
@@ -53,7 +53,7 @@ Partial Public Class BasinDataFromCorine
 
             System.Windows.Forms.Application.DoEvents()
 
-            ProcessOneGridData_2(OutputFileImper, ValDefaultImper.Value, ImperiousnessValues)
+            ProcessOneGridData(OutputFileImper, ValDefaultImper.Value, ImperiousnessValues)
         End If
 
         LabelProgress.Text = "Done!"
@@ -126,7 +126,7 @@ Partial Public Class BasinDataFromCorine
     ''' Writes grid data over the selected grid: DefaultValue everywhere, then in each polygon the
     ''' value of the CorinePair whose code is the polygon's code (codes not in Values keep the default).
     ''' </summary>
-    Private Sub ProcessOneGridData_2(ByVal OutputFile As ReadFile, ByVal DefaultValue As Single, ByVal Values As ArrayList)
+    Private Sub ProcessOneGridData(ByVal OutputFile As ReadFile, ByVal DefaultValue As Single, ByVal Values As ArrayList)
 
         If Me.chkListShapes.SelectedItems.Count <> 1 Then
             MsgBox("Please Select a Shapefile", 64, "Information")

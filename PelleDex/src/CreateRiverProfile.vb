@@ -17,20 +17,20 @@ Public Class CreateRiverProfile
 
     Private Sub ButtonOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
 
-        Dim iDNT As OneDisplay
+        Dim MyDisplay As OneDisplay
         Dim Stream As Mohid_Base.OutData
         Dim mydrainagenet As DrainageNet
         Dim dTotalDistance As Single
         Dim CurrentCoord As PointF
         Dim str() As String
         Dim drOriginReach() As DataRow
-        Dim drNextReach() As DataRow
+        Dim drNode() As DataRow
         Dim CrossSect As CrossSection
         Dim DownstreamCrossSect As CrossSection
         Dim CrossSectIndex As Integer
 
 
-        iDNT = Me.Owner
+        MyDisplay = Me.Owner
 
         'Checks the Selected items
         If chkDNTFiles.CheckedItems.Count = 0 Then
@@ -53,7 +53,7 @@ Public Class CreateRiverProfile
         Try
 
             'Get the Drainage Network data
-            mydrainagenet = iDNT.Item(chkDNTFiles.CheckedItems.Item(0))
+            mydrainagenet = MyDisplay.Item(chkDNTFiles.CheckedItems.Item(0))
 
             'creates the OutData object
             Stream = New OutData(Locations.File)
@@ -74,10 +74,10 @@ Public Class CreateRiverProfile
             drOriginReach = mydrainagenet.DataTableReaches.Select("ID = " & ValStartReach.Value.ToString)
             ' Column 1 of a reach row is its first node, and column 2 is matched against [Upstream
             ' Node] to find the next reach. Nodes hold X in column 1 and Y in column 2.
-            drNextReach = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(1).ToString)
+            drNode = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(1).ToString)
 
-            startpoint.X = CSng(drNextReach(0).Item(1))
-            startpoint.Y = CSng(drNextReach(0).Item(2))
+            startpoint.X = CSng(drNode(0).Item(1))
+            startpoint.Y = CSng(drNode(0).Item(2))
 
             Stream.WriteDataLine("<begin_line>")
 
@@ -88,46 +88,46 @@ Public Class CreateRiverProfile
             Do 'Iterates on the downstream reaches
 
                 'Get the node
-                drNextReach = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(1).ToString)
+                drNode = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(1).ToString)
 
                 'Total distance
-                dTotalDistance = dTotalDistance + Math.Sqrt((drNextReach(0).Item(1) - startpoint.X) ^ 2 + (drNextReach(0).Item(2) - startpoint.Y) ^ 2)
+                dTotalDistance = dTotalDistance + Math.Sqrt((drNode(0).Item(1) - startpoint.X) ^ 2 + (drNode(0).Item(2) - startpoint.Y) ^ 2)
 
                 'changes starting point
-                startpoint.X = drNextReach(0).Item(1)
-                startpoint.Y = drNextReach(0).Item(2)
+                startpoint.X = drNode(0).Item(1)
+                startpoint.Y = drNode(0).Item(2)
 
                 'writes the data
                 If RadioAcc.Checked = True Then
 
-                    Stream.WriteDataLine(drNextReach(0).Item(1).ToString & " " & drNextReach(0).Item(2).ToString & " " & dTotalDistance.ToString)
+                    Stream.WriteDataLine(drNode(0).Item(1).ToString & " " & drNode(0).Item(2).ToString & " " & dTotalDistance.ToString)
 
                 Else
 
                     ' Column 5 of a node row holds its cross section, used in Topography mode.
-                    CrossSect = CType(drNextReach(0).Item(5), CrossSection)
-                    Stream.WriteDataLine(drNextReach(0).Item(1).ToString & " " & drNextReach(0).Item(2).ToString & " " & CrossSect.BottomLevel.ToString)
+                    CrossSect = CType(drNode(0).Item(5), CrossSection)
+                    Stream.WriteDataLine(drNode(0).Item(1).ToString & " " & drNode(0).Item(2).ToString & " " & CrossSect.BottomLevel.ToString)
 
                 End If
 
 
                 'Get the node
-                drNextReach = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(2).ToString)
+                drNode = mydrainagenet.DataTableNodes.Select("ID = " & drOriginReach(0).Item(2).ToString)
 
                 If drOriginReach(0).Item(0) = ValEndReach.Value Then
 
                     'Total distance
-                    dTotalDistance = dTotalDistance + Math.Sqrt((drNextReach(0).Item(1) - startpoint.X) ^ 2 + (drNextReach(0).Item(2) - startpoint.Y) ^ 2)
+                    dTotalDistance = dTotalDistance + Math.Sqrt((drNode(0).Item(1) - startpoint.X) ^ 2 + (drNode(0).Item(2) - startpoint.Y) ^ 2)
 
                     'writes the data
                     If RadioAcc.Checked = True Then
 
-                        Stream.WriteDataLine(drNextReach(0).Item(1).ToString & " " & drNextReach(0).Item(2).ToString & " " & dTotalDistance.ToString)
+                        Stream.WriteDataLine(drNode(0).Item(1).ToString & " " & drNode(0).Item(2).ToString & " " & dTotalDistance.ToString)
 
                     Else
 
-                        DownstreamCrossSect = CType(drNextReach(0).Item(5), CrossSection)
-                        Stream.WriteDataLine(drNextReach(0).Item(1).ToString & " " & drNextReach(0).Item(2).ToString & " " & DownstreamCrossSect.BottomLevel.ToString)
+                        DownstreamCrossSect = CType(drNode(0).Item(5), CrossSection)
+                        Stream.WriteDataLine(drNode(0).Item(1).ToString & " " & drNode(0).Item(2).ToString & " " & DownstreamCrossSect.BottomLevel.ToString)
 
                     End If
 
@@ -136,7 +136,7 @@ Public Class CreateRiverProfile
                 Else
 
                     'get next downstream reach
-                    drOriginReach = mydrainagenet.DataTableReaches.Select("[Upstream Node] = " & drNextReach(0).Item(0).ToString)
+                    drOriginReach = mydrainagenet.DataTableReaches.Select("[Upstream Node] = " & drNode(0).Item(0).ToString)
 
                 End If
 

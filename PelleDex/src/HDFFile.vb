@@ -110,7 +110,7 @@ Public Class HDFFile
     ''' After data selection, the limits are copied from HDFData only when it is ready to render.
     ''' Otherwise LimitsValid is cleared so stale limits are not used.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDataSelection.Click
+    Private Sub btnDataSelection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDataSelection.Click
         Me.HDFData.ShowDialog()
         Call EnableDisableGroups()
         If HDFData.ReadyToRender Then

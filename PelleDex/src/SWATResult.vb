@@ -130,7 +130,7 @@ Public Class SWATResult
         End Get
     End Property
 
-    Private Sub Shapefile_Closing(ByVal sender As Object, _
+    Private Sub SWATResult_Closing(ByVal sender As Object, _
            ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         'Update data only if ok
@@ -173,8 +173,7 @@ Public Class SWATResult
     Private Sub OpenHDFFile(ByVal Filename As String)
 
         'Create HDF class
-        Const fillvalue As Integer = 0
-        Dim VCHDF As New VCHDF
+        Dim myHDF As New VCHDF
         Dim status As Integer
         Dim title As String
         title = ""
@@ -183,7 +182,7 @@ Public Class SWATResult
         Dim myRoot As HDFTreeNode
 
         'Initialize FORTRAN interface.
-        With VCHDF
+        With myHDF
             status = .H5open_VB()
 
             'Open an existing file.
@@ -204,13 +203,13 @@ Public Class SWATResult
             Me.TreeView1.Nodes.Add(myRoot)
 
             'Search all childs
-            FillSubGroup(Filename, VCHDF, myRoot, root_id, "/")
+            FillSubGroup(Filename, myHDF, myRoot, root_id, "/")
 
             'Close root group.
             status = .H5Gclose_VB(root_id)
             myRoot.Expand()
             ' The time list is read while the file is still open, before it is closed below.
-            ReadOneSubGroup(VCHDF, file_id, "/Time", Me.TimeCollection)
+            ReadOneSubGroup(myHDF, file_id, "/Time", Me.TimeCollection)
 
 
             'Close the file.
@@ -219,7 +218,7 @@ Public Class SWATResult
         End With
 
     End Sub
-    Private Sub ReadOneSubGroup(ByVal HDFFile As VCHDF, ByVal file_id As Integer, ByVal GroupName As String, ByRef CurrCollection As VB.Collection)
+    Private Sub ReadOneSubGroup(ByVal myHDF As VCHDF, ByVal file_id As Integer, ByVal GroupName As String, ByRef CurrCollection As VB.Collection)
 
         'Deal : Add Time values to the collection
 
@@ -233,36 +232,35 @@ Public Class SWATResult
         Dim dataspace As Integer
         Dim rank As Integer
         title = ""
-        Dim Maxdims(6) As Integer
-        Dim Maxdims2(6) As Integer
+        Dim Dims(6) As Integer
+        Dim MaxDims(6) As Integer
         Dim size As UInt32
 
-        group_id = HDFFile.H5Gopen_VB(file_id, GroupName)
+        group_id = myHDF.H5Gopen_VB(file_id, GroupName)
         Dim value() As Single
         Dim value2() As Single
         Dim nInstants As Integer
-        status2 = HDFFile.H5Gget_num_objs_VB(group_id, nInstants)
+        status2 = myHDF.H5Gget_num_objs_VB(group_id, nInstants)
         For j = 0 To nInstants - 1
-            status2 = HDFFile.H5Gget_objname_by_idx_VB(group_id, Convert.ToUInt64(j), title, Convert.ToUInt32(title.Length))
+            status2 = myHDF.H5Gget_objname_by_idx_VB(group_id, Convert.ToUInt64(j), title, Convert.ToUInt32(title.Length))
             'Open the dataset.
-            dataset_id = HDFFile.H5Dopen_VB(group_id, title)
+            dataset_id = myHDF.H5Dopen_VB(group_id, title)
 
             'Get datatype and dataspace.
-            datatype = HDFFile.H5Dget_type_VB(dataset_id)
-            size = HDFFile.H5Tget_size_VB(datatype)
-            dataclass = HDFFile.H5Tget_class_VB(datatype)
-            dataspace = HDFFile.H5Dget_space_VB(dataset_id)
-            rank = HDFFile.H5Sget_simple_extent_dims_VB(dataspace, Maxdims, Maxdims2) 'metodo retorn rank
-            status2 = HDFFile.H5Sselect_all_VB(dataspace)
+            datatype = myHDF.H5Dget_type_VB(dataset_id)
+            size = myHDF.H5Tget_size_VB(datatype)
+            dataclass = myHDF.H5Tget_class_VB(datatype)
+            dataspace = myHDF.H5Dget_space_VB(dataset_id)
+            rank = myHDF.H5Sget_simple_extent_dims_VB(dataspace, Dims, MaxDims) 'metodo retorn rank
+            status2 = myHDF.H5Sselect_all_VB(dataspace)
 
 
             ' The buffer is sized from the first dimension only, so each time dataset must be
             ' one-dimensional; the values are read as native floats whatever type is stored.
-            ReDim value(0 To Maxdims(0) - 1)
-            ReDim value2(0 To Maxdims(0) - 1)
+            ReDim value(0 To Dims(0) - 1)
             'Read the data.
-            status2 = HDFFile.H5Dread_VB(dataset_id, HDFFile.H5T_NATIVE_FLOAT_VB, _
-            HDFFile.H5S_ALL_VB, HDFFile.H5S_ALL_VB, HDFFile.H5P_DEFAULT_VB, value)
+            status2 = myHDF.H5Dread_VB(dataset_id, myHDF.H5T_NATIVE_FLOAT_VB, _
+            myHDF.H5S_ALL_VB, myHDF.H5S_ALL_VB, myHDF.H5P_DEFAULT_VB, value)
             ' Arrays are references, so Erase only clears the variable and the collection keeps
             ' the array. ReDim makes a new array each pass, so every instant has its own.
             value2 = value
@@ -271,13 +269,13 @@ Public Class SWATResult
             Erase value
             Erase value2
 
-            status2 = HDFFile.H5Tclose_VB(datatype)
-            status2 = HDFFile.H5Sclose_VB(dataspace)
-            status2 = HDFFile.H5Dclose_VB(dataset_id)
+            status2 = myHDF.H5Tclose_VB(datatype)
+            status2 = myHDF.H5Sclose_VB(dataspace)
+            status2 = myHDF.H5Dclose_VB(dataset_id)
 
         Next
         'Close the group.
-        status2 = HDFFile.H5Gclose_VB(group_id)
+        status2 = myHDF.H5Gclose_VB(group_id)
 
     End Sub
 

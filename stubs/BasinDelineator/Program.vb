@@ -27,7 +27,7 @@ Module Program
             Console.Error.WriteLine("No <BeginGridData2D> block in " & TopographicFile)
             Return 1
         End If
-        Dim Rows As Integer = Bounds(ILB_IUB), Cols As Integer = Bounds(JLB_JUB)
+        Dim Rows As Integer = CellCount(ILB_IUB), Cols As Integer = CellCount(JLB_JUB)
         Dim Values As New List(Of String)
         For Each Line As String In Topography.BlockLines()
             If Line.Trim() <> "" Then Values.Add(Line.Trim())
@@ -68,7 +68,7 @@ Module Program
     End Function
 
     ' "LB UB" -> number of cells.
-    Private Function Bounds(ByVal Text As String) As Integer
+    Private Function CellCount(ByVal Text As String) As Integer
         Dim Parts() As String = Text.Split(New Char() {" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
         Return CInt(Parts(1)) - CInt(Parts(0)) + 1
     End Function

@@ -1,6 +1,6 @@
 ' Stands in for VCHDF, the HDF5 wrapper the program calls (New VCHDF, then its H5*_VB members).
 ' Hands on to Debian's HDF5 library (libhdf5_serial.so.103, package libhdf5-103-1) by DllImport.
-' HandleTable are Int32 for the callers; this class's own table maps them to the library's 64-bit hid_t.
+' Handles are Int32 for the callers; this class's own table maps them to the library's 64-bit hid_t.
 ' Dimensions come back in reversed (Fortran) order, and object names whole whatever size is passed.
 Imports System.Collections.Generic
 Imports System.Runtime.InteropServices
