@@ -21,13 +21,10 @@ Public Class CreateRiverProfile
         Dim Stream As Mohid_Base.OutData
         Dim mydrainagenet As DrainageNet
         Dim dTotalDistance As Single
-        Dim CurrentCoord As PointF
-        Dim str() As String
         Dim drOriginReach() As DataRow
         Dim drNode() As DataRow
         Dim CrossSect As CrossSection
         Dim DownstreamCrossSect As CrossSection
-        Dim CrossSectIndex As Integer
 
 
         MyDisplay = Me.Owner
@@ -146,8 +143,6 @@ Public Class CreateRiverProfile
             Stream.Finish()
 
         Catch ex As Exception
-
-            Dim spec As String = ex.ToString
 
             ' The file of a profile that failed is closed (a write error may fail again here) and
             ' removed.

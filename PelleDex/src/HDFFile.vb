@@ -256,8 +256,8 @@ Public Class HDFFile
                         ' The vector sits at the centre of its cell: the mean of the four corner
                         ' nodes. This needs grid arrays one larger than the data in both
                         ' directions. Example: corners with X at 0, 10, 0, 10 give 5.
-                        Vec(CountVec).Position.X = CSng(((CX(I, J) + CX(I + 1, J)) / 2 + (CX(I, J + 1) + CX(I + 1, J + 1)) / 2) / 2)
-                        Vec(CountVec).Position.Y = CSng(((CY(I, J) + CY(I + 1, J)) / 2 + (CY(I, J + 1) + CY(I + 1, J + 1)) / 2) / 2)
+                        Vec(CountVec).Position.X = ((CX(I, J) + CX(I + 1, J)) / 2 + (CX(I, J + 1) + CX(I + 1, J + 1)) / 2) / 2
+                        Vec(CountVec).Position.Y = ((CY(I, J) + CY(I + 1, J)) / 2 + (CY(I, J + 1) + CY(I + 1, J + 1)) / 2) / 2
 
 
                         Dim radians As Single
@@ -480,8 +480,8 @@ Public Class HDFFile
             ReDim Centre(Data.GetUpperBound(0), Data.GetUpperBound(1))
             For I = 0 To Data.GetUpperBound(0)
                 For J = 0 To Data.GetUpperBound(1)
-                    Centre(I, J).X = CSng((CX(I, J) + CX(I + 1, J) + CX(I, J + 1) + CX(I + 1, J + 1)) / 4)
-                    Centre(I, J).Y = CSng((CY(I, J) + CY(I + 1, J) + CY(I, J + 1) + CY(I + 1, J + 1)) / 4)
+                    Centre(I, J).X = (CX(I, J) + CX(I + 1, J) + CX(I, J + 1) + CX(I + 1, J + 1)) / 4
+                    Centre(I, J).Y = (CY(I, J) + CY(I + 1, J) + CY(I, J + 1) + CY(I + 1, J + 1)) / 4
                 Next
             Next
             Segments = New ArrayList
@@ -635,7 +635,7 @@ Public Class HDFFile
         Get
             Dim Id As Integer
             Id = Me.CurrentIndex(IndexByDate, ActualTime, Index)
-            If Id > 0 Then Return Vectores.Item(System.Math.Min(Id, CInt(Vectores.Count)))
+            If Id > 0 Then Return Vectores.Item(System.Math.Min(Id, Vectores.Count))
         End Get
     End Property
 
@@ -643,7 +643,7 @@ Public Class HDFFile
         Get
             Dim Id As Integer
             Id = Me.CurrentIndex(IndexByDate, ActualTime, Index)
-            If Id > 0 Then Return Particles2D.Item(System.Math.Min(Id, CInt(Particles2D.Count)))
+            If Id > 0 Then Return Particles2D.Item(System.Math.Min(Id, Particles2D.Count))
         End Get
     End Property
 
@@ -652,14 +652,14 @@ Public Class HDFFile
         Get
             Dim Id As Integer
             Id = Me.CurrentIndex(IndexByDate, ActualTime, Index)
-            If Id > 0 Then Return Me.BottomMatrixes2D.Item(System.Math.Min(CInt(Id), CInt(BottomMatrixes2D.Count)))
+            If Id > 0 Then Return Me.BottomMatrixes2D.Item(System.Math.Min(Id, BottomMatrixes2D.Count))
         End Get
     End Property
     Public ReadOnly Property BottomColor(ByVal IndexByDate As Boolean, ByVal ActualTime As Date, ByVal Index As Integer) As OpenGLColor(,)
         Get
             Dim Id As Integer
             Id = Me.CurrentIndex(IndexByDate, ActualTime, Index)
-            If Id > 0 Then Return Me.BottomColorMatrixes.Item(System.Math.Min(CInt(Id), CInt(Me.BottomColorMatrixes.Count)))
+            If Id > 0 Then Return Me.BottomColorMatrixes.Item(System.Math.Min(Id, Me.BottomColorMatrixes.Count))
         End Get
     End Property
 

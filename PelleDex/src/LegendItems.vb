@@ -10,11 +10,9 @@ Public Class LegendItems
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        Dim aux As Label
         ' Runs after InitializeComponent so Me.Text already holds the designer caption, making the
         ' label read its own text followed by " - Legend Item".
-        aux = GISBaseLabel1
-        aux.Text = aux.Text & " - " & Me.Text
+        Me.GISBaseLabel1.Text = Me.GISBaseLabel1.Text & " - " & Me.Text
     End Sub
 
     ''' <summary>

@@ -255,7 +255,6 @@ Partial Public Class RefineGrid
         Dim auxXY_Temp2 As Single
         Dim auxXY_Temp3 As Single
         Dim RefineXY As Single
-        Dim XY As Single
 
         ' This returns the corner itself without reading the neighbours at i or j.
         If fi = 1 And fj = 1 Then
@@ -271,8 +270,7 @@ Partial Public Class RefineGrid
             If fj > 1 Then auxXY_Temp2 = (1.0 - RefineXY) * SpatialXY(i, j - 1) + RefineXY * SpatialXY(i, j)
             RefineXY = CType(fi - 1, Single) / CType(RefinementI, Single)
             auxXY_Temp3 = (1.0 - RefineXY) * auxXY_Temp1 + RefineXY * auxXY_Temp2
-            XY = auxXY_Temp3
-            Return XY
+            Return auxXY_Temp3
         End If
 
     End Function

@@ -175,8 +175,6 @@ Public Class SWATResult
         'Create HDF class
         Dim myHDF As New VCHDF
         Dim status As Integer
-        Dim title As String
-        title = ""
         Dim file_id As Integer
         Dim root_id As Integer
         Dim myRoot As HDFTreeNode
@@ -187,7 +185,7 @@ Public Class SWATResult
 
             'Open an existing file.
             file_id = .H5Fopen_VB(Filename, .H5F_ACC_RDONLY_VB, _
-                Convert.ToUInt32(.H5P_DEFAULT_VB))
+                .H5P_DEFAULT_VB)
 
             'Open root group.
             root_id = .H5Gopen_VB(file_id, "/")
@@ -266,7 +264,6 @@ Public Class SWATResult
             value2 = value
             Erase value
             CurrCollection.Add(value2)
-            Erase value
             Erase value2
 
             status2 = myHDF.H5Tclose_VB(datatype)

@@ -17,7 +17,6 @@ Namespace Mohid_Base
 
         Public Sub New(ByVal FileName As String)
             Lines = File.ReadAllLines(FileName)
-            BlockBegin(0) = -1
             BlockEnd(0) = Lines.Length
             BlockMark(0) = ""
         End Sub
