@@ -26,7 +26,7 @@ Partial Public Class BasinDataFromCorine
 
         ' MultiSelect is off, so this rejects a run with no grid selected.
         If Me.chkListGrids.SelectedIndices.Count <> 1 Then
-            MsgBox("Please Select a Grid", 64, "Information")
+            MsgBox("Please Select a Grid", MsgBoxStyle.Information, "Information")
 
             Exit Sub
         End If
@@ -129,7 +129,7 @@ Partial Public Class BasinDataFromCorine
     Private Sub ProcessOneGridData(ByVal OutputFile As ReadFile, ByVal DefaultValue As Single, ByVal Values As ArrayList)
 
         If Me.chkListShapes.SelectedItems.Count <> 1 Then
-            MsgBox("Please Select a Shapefile", 64, "Information")
+            MsgBox("Please Select a Shapefile", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
 

@@ -154,7 +154,7 @@ Public Class CreateRiverProfile
                 System.IO.File.Delete(Locations.File)
             End If
 
-            MsgBox("Internal Error" & Chr(10) & ex.Message & Chr(10) & "Invalid Start / End Node Pair?", MsgBoxStyle.Information, "Information")
+            MsgBox("Internal Error" & vbLf & ex.Message & vbLf & "Invalid Start / End Node Pair?", MsgBoxStyle.Information, "Information")
 
         End Try
 

@@ -25,7 +25,7 @@ Public Class Grid
     ''' <summary>
     ''' RefineGrid writes this value in the corners of unmapped cells.
     ''' </summary>
-    Private Const FillValue As Single = -9.9E+15F
+    Public Const FillValue As Single = -9.9E+15F
 
     Public Sub New(ByVal FileName As String, ByVal LoadFile As Boolean, ByRef Success As Boolean)
         MyBase.New(FileName)

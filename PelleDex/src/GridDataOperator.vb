@@ -50,9 +50,6 @@ Public Class GridDataOperator
     ''' Cells with the fill value, or below Min / above Max when checked, keep their value.
     ''' </summary>
     Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The fill value grid cells take where no data is (as RefineGrid writes it).
-        Const FillValue As Single = -9.9E+15F
-
         Dim MyDisplay As OneDisplay
         Dim GridData1 As Bathymetry
         Dim GridData2 As Bathymetry = Nothing
@@ -93,7 +90,7 @@ Public Class GridDataOperator
             For j = 0 To GridData1.JUB - GridData1.JLB
                 Value = GridData1(i, j)
 
-                If chkFill.Checked And (Value = FillValue Or (Not GridData2 Is Nothing AndAlso GridData2(i, j) = FillValue)) Then Continue For
+                If chkFill.Checked And (Value = Grid.FillValue Or (Not GridData2 Is Nothing AndAlso GridData2(i, j) = Grid.FillValue)) Then Continue For
                 If chkMinimum.Checked AndAlso Value < CSng(txtMin.Text) Then Continue For
                 If chkMaximum.Checked AndAlso Value > CSng(txtMax.Text) Then Continue For
 

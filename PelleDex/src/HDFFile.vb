@@ -267,7 +267,7 @@ Public Class HDFFile
                         ' and the result lands in 0..360. Examples: (X,Y) = (-1,1) gives 45, then
                         ' 135; (-1,-1) gives -45, then 225; (1,-1) gives -45, then 315.
                         radians = CSng(Math.Asin(YVel(I, J) / Modulus(I, J)))
-                        ang = radians * 180 / 3.14159265358979
+                        ang = radians * 180 / Math.PI
 
                         If ang >= 0 And XVel(I, J) >= 0 Then
                             ang = ang

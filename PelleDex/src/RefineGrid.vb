@@ -73,12 +73,12 @@ Partial Public Class RefineGrid
         ' In VB, comparing a String to Nothing with = is also true for "", so an empty path is
         ' caught here.
         If Me.NewGrid.File = Nothing Then
-            MsgBox("Please define the refined grid output file. ", 64, "Error")
+            MsgBox("Please define the refined grid output file. ", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
 
         If Me.GridList.CheckedItems.Count <> 1 Then
-            MsgBox("Only One grid can/must be selected", 64, "Error")
+            MsgBox("Only One grid can/must be selected", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
 
@@ -137,8 +137,8 @@ Partial Public Class RefineGrid
                                 Else
                                     ' A fine corner takes this fill value when a corner that
                                     ' SubGrid weighs for it is unmapped.
-                                    XX_out(EndSubGrid_i, EndSubGrid_j) = -9.9E+15F
-                                    YY_out(EndSubGrid_i, EndSubGrid_j) = -9.9E+15F
+                                    XX_out(EndSubGrid_i, EndSubGrid_j) = Grid.FillValue
+                                    YY_out(EndSubGrid_i, EndSubGrid_j) = Grid.FillValue
                                 End If
 
                             End If
@@ -237,7 +237,7 @@ Partial Public Class RefineGrid
 
         End If
 
-        MsgBox("Refined grid created successfully!", 64, "Refine grid")
+        MsgBox("Refined grid created successfully!", MsgBoxStyle.Information, "Refine grid")
 
         ' When the form is shown with ShowDialog, setting DialogResult closes it.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -118,17 +118,17 @@ Public Class ShapeToGridData
     Private Sub btnRun_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Me.chkListShapes.SelectedItems.Count <> 1 Then
-            MsgBox("Please Select a Shapefile", 64, "Information")
+            MsgBox("Please Select a Shapefile", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
 
         If Me.chkListGrids.SelectedItems.Count <> 1 Then
-            MsgBox("Please Select a Grid", 64, "Information")
+            MsgBox("Please Select a Grid", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
 
         If Me.OutputFile.File = Nothing Then
-            MsgBox("Please define the output file.", 64, "Information")
+            MsgBox("Please define the output file.", MsgBoxStyle.Information, "Information")
             Exit Sub
         End If
 
