@@ -1,7 +1,7 @@
 Namespace PelleDex.Tests
 
     ''' <summary>
-    ''' The display's jobs as the main window calls them: open files, save a layer as, remove,
+    ''' What the display does when the main window calls it: open files, save a layer as, remove,
     ''' project save/open, the date and index animators over a SWAT result, the viewports.
     ''' </summary>
     Public Class DisplayTests

@@ -1,7 +1,7 @@
 Namespace PelleDex.Tests
 
     ''' <summary>
-    ''' The Tools menu jobs: each tool opened over a display as the main window opens it (lists of
+    ''' The Tools menu: each tool opened over a display as the main window opens it (lists of
     ''' clones of the display's layers, ShowDialog with the display as owner), its button clicked.
     ''' </summary>
     Public Class ToolsTests
